@@ -1,0 +1,69 @@
+Option Strict On
+
+Imports System.Web.Services
+
+''' <summary>
+''' Same calculation as DaysTilEomService, under a different method name.
+''' </summary>
+Public Class DaysTilEOM
+    Inherits System.Web.Services.WebService
+
+#Region " Web Services Designer Generated Code "
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Web Services Designer.
+        InitializeComponent()
+
+        'Add your own initialization code after the InitializeComponent() call
+
+    End Sub
+
+    'Required by the Web Services Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Web Services Designer
+    'It can be modified using the Web Services Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+    End Sub
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        'CODEGEN: This procedure is required by the Web Services Designer
+        'Do not modify it using the code editor.
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+
+    End Sub
+
+#End Region
+
+    <WebMethod()> Public Function CalculateDaysUntilMonthEnd(ByVal indate As String, ByVal userid As String) As Integer
+        Dim ourMonth As Date
+        Dim nextMonth As Date
+        Dim thisyear As Date
+        Dim endOfOurMonth As Date
+
+        ' A non-numeric code makes CInt throw rather than return -1.
+        If Not (Len(userid) = 4 And CInt(userid) > 100 And CInt(userid) < 500) Then
+            Return (-1)
+        End If
+
+        ' DateValue parses with the current culture and keeps no time part, so the difference is
+        ' whole days.
+        thisyear = DateValue(indate)
+        nextMonth = DateAdd(DateInterval.Month, 1, thisyear)
+        ' Day 1 of the month after indate, so the step back lands on the last day even in
+        ' February.
+        ourMonth = DateSerial(Year(nextMonth), Month(nextMonth), 1)
+        endOfOurMonth = DateAdd(DateInterval.Day, -1, ourMonth)
+
+        ' 2024-01-31 gives 0 and 2023-02-10 gives 18.
+        Return CInt(DateDiff(DateInterval.Day, thisyear, endOfOurMonth))
+    End Function
+End Class
