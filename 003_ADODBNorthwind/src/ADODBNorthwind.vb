@@ -40,7 +40,7 @@ Public Class MyADODBNorthwind
         End While
 
         ' An order with no rows gives 0.
-        Return lngRecords
+        Return sngTotal
     End Function
 
     Function MyPercentIncrease(ByVal OrderID As Integer, ByVal Percent As Double) As Decimal

@@ -168,7 +168,7 @@ Public Class DataTypesForm3
         Next
 
         'Just display the array to see if it works
-        DisplayTwoDArray(array2D)
+        Form1.DisplayTwoDArray(array2D)
 
     End Sub
 

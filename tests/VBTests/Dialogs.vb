@@ -69,6 +69,15 @@ Public NotInheritable Class Dialogs
         Return Nothing
     End Function
 
+    ''' <summary>Lets the program run, timers included, until count boxes or forms have shown.</summary>
+    Public Sub WaitFor(ByVal count As Integer)
+        Dim deadline As Date = Now.AddSeconds(30)
+        Do While Shown.Count < count AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Poll.Dispose()
     End Sub

@@ -1,0 +1,19 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>Reads the run folder's databases directly, to check what a part wrote there.</summary>
+Public Module Database
+    Public Const Northwind As String = "C:/Program Files/Microsoft Office/Office10/Samples/Northwind.mdb"
+
+    ''' <summary>The first value that the SQL returns, with its ? marks taking the values given.</summary>
+    Public Function Scalar(ByVal file As String, ByVal sql As String, ByVal ParamArray values As Object()) As Object
+        Using connection As New SqliteConnection("Data Source=" & file)
+            connection.Open()
+            Dim command As SqliteCommand = connection.CreateCommand()
+            command.CommandText = sql
+            For Each value As Object In values
+                command.Parameters.Add(New SqliteParameter() With {.Value = value})
+            Next
+            Return command.ExecuteScalar()
+        End Using
+    End Function
+End Module
