@@ -92,6 +92,12 @@ Public NotInheritable Class Dialogs
         CType(Control(owner, name), Button).PerformClick()
     End Sub
 
+    ''' <summary>Follows a link label's link as a user's click does, so its LinkClicked handlers run.</summary>
+    Public Shared Sub Follow(ByVal owner As Control, ByVal name As String)
+        Dim link As LinkLabel = CType(Control(owner, name), LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
     ''' <summary>Runs a program from its start (Sub Main), as its user starts it.</summary>
     Public Shared Sub Start(ByVal program As String)
         Dim main As MethodInfo = Assembly.Load(program).EntryPoint
