@@ -3,8 +3,10 @@ Option Strict On
 Imports System.Web.Services
 
 ''' <summary>
-''' Same calculation as DaysTilEomService, under a different method name.
+''' Same calculation as DaysTilEomService, under a different method name, offered to clients as
+''' operation DaysTilEOM in their namespace.
 ''' </summary>
+<WebService(Namespace:="http://www.meldedex.com/DaysTilEOM")> _
 Public Class DaysTilEOM
     Inherits System.Web.Services.WebService
 
@@ -43,7 +45,7 @@ Public Class DaysTilEOM
 
 #End Region
 
-    <WebMethod()> Public Function CalculateDaysUntilMonthEnd(ByVal indate As String, ByVal userid As String) As Integer
+    <WebMethod(MessageName:="DaysTilEOM")> Public Function CalculateDaysUntilMonthEnd(ByVal indate As String, ByVal userid As String) As Integer
         Dim ourMonth As Date
         Dim nextMonth As Date
         Dim thisyear As Date

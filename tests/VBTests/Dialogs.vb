@@ -98,9 +98,9 @@ Public NotInheritable Class Dialogs
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
-    ''' <summary>Runs a program from its start (Sub Main), as its user starts it.</summary>
-    Public Shared Sub Start(ByVal program As String)
+    ''' <summary>Runs a program from its start (Sub Main), as its user starts it, with the arguments given.</summary>
+    Public Shared Sub Start(ByVal program As String, ParamArray args As String())
         Dim main As MethodInfo = Assembly.Load(program).EntryPoint
-        main.Invoke(Nothing, If(main.GetParameters().Length = 0, Nothing, New Object() {New String() {}}))
+        main.Invoke(Nothing, If(main.GetParameters().Length = 0, Nothing, New Object() {args}))
     End Sub
 End Class

@@ -1,0 +1,1 @@
+<%@ WebService Language="vb" Codebehind="DaysTilEOM.vb" Class="DaysTilEOM.DaysTilEOM" %>

@@ -1,0 +1,1 @@
+<%@ WebService Language="vb" Codebehind="DaysTilEomService.vb" Class="DaysTilEOM.DaysTilEomService" %>

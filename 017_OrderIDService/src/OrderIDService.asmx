@@ -1,0 +1,1 @@
+<%@ WebService Language="vb" Codebehind="OrderIDService.asmx.vb" Class="OrderIDService.OrderIDService" %>
