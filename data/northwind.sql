@@ -126,7 +126,8 @@ INSERT INTO Orders VALUES
  (10810, 'LAUGB', 2, '1998-01-01 00:00:00', '1998-01-29 00:00:00', '1998-01-07 00:00:00', 3, 4.33, 'Laughing Bacchus Wine Cellars', 'Vancouver', 'Canada');
 
 -- Columns in this order: the parts read UnitPrice, Quantity and Discount as columns 2, 3 and 4.
-CREATE TABLE [Order Details] (OrderID INT NOT NULL, ProductID INT NOT NULL, UnitPrice CURRENCY NOT NULL, Quantity SMALLINT NOT NULL, Discount REAL NOT NULL, PRIMARY KEY (OrderID, ProductID));
+-- OrderID INTEGER, as in Orders (Int64 both), so a relation can join them.
+CREATE TABLE [Order Details] (OrderID INTEGER NOT NULL, ProductID INT NOT NULL, UnitPrice CURRENCY NOT NULL, Quantity SMALLINT NOT NULL, Discount REAL NOT NULL, PRIMARY KEY (OrderID, ProductID));
 INSERT INTO [Order Details] VALUES
  (10248, 11, 14, 12, 0), (10248, 42, 9.8, 10, 0), (10248, 72, 34.8, 5, 0),
  (10249, 14, 18.6, 9, 0), (10249, 51, 42.4, 40, 0),

@@ -143,6 +143,8 @@ Public Class Form3
     ''' current row.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        ' Mono leaves removed bindings writing to the current row; suspended, they write nothing.
+        BindingContext(das1, "Shippers").SuspendBinding()
         ' Remove the data bindings from each textbox.
         TextBox1.DataBindings.Clear()
         TextBox2.DataBindings.Clear()
@@ -174,6 +176,7 @@ Public Class Form3
         AddHandler dap1.RowUpdated, New OleDbRowUpdatedEventHandler(AddressOf OnRowUpdated)
         dap1.Update(das1, "Shippers")
         'update bindings and move to newly added record
+        BindingContext(das1, "Shippers").ResumeBinding()
 
         TextBox1.DataBindings.add("Text", das1, "Shippers.ShipperID")
         TextBox2.DataBindings.add("Text", das1, "Shippers.CompanyName")
