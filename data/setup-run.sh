@@ -19,6 +19,10 @@ database dbdatatypes.sql "C:/pawvbnet/MetaDataLooping/bin/dbDataTypes.mdb"
 database dbdatatypes.sql "C:/bravelio/MetaDataLooping/bin/dbDataTypes.mdb"
 database mynwtables.sql MyNWTables.mdb
 database mynwtables-workgroup.sql MyNWTables.mdw
+# The SQL Server stand-in's Northwind on server localhost, with the SQL logins it accepts.
+database northwind.sql localhost/Northwind.mdf
+sqlite3 localhost/Northwind.mdf "CREATE TABLE Logins (UserName VARCHAR(128) PRIMARY KEY, Password VARCHAR(128));
+INSERT INTO Logins VALUES ('SampleUser', 'YOUR_PASSWORD');"
 
 # A blank 32 x 32 picture for each of the first five employees.
 python3 - blank.bmp <<'PY'

@@ -1,7 +1,9 @@
 ' Stand-in for System.Data.OleDb.OleDbConnection, which Mono lacks. The Access databases are
 ' SQLite files laid out in the run folder; Open finds the Data Source as Windows would and opens it
 ' with Mono.Data.Sqlite. A Jet workgroup file (Jet OLEDB:System database) is an SQLite file whose
-' Users table holds the accounts Open accepts.
+' Users table holds the accounts Open accepts. Provider=SQLOLEDB stands in for SQL Server: Initial
+' Catalog X on server S is the SQLite file S\X.mdf; Integrated Security=SSPI is let in, and a SQL
+' login must be in that database's Logins table.
 Imports System.Data.Common
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -85,8 +87,13 @@ Namespace Global.System.Data.OleDb
         Public Overrides Sub Open()
             Dim file As String
             If State = ConnectionState.Open Then Throw New InvalidOperationException("The connection is already Open (state=Open).")
-            file = JetFile(DataSource)
-            If Keyword("Jet OLEDB:System database") <> "" Then CheckAccount(JetFile(Keyword("Jet OLEDB:System database")))
+            If String.Compare(Provider, "SQLOLEDB", True) = 0 Then
+                file = JetFile(DataSource & "\" & Database & ".mdf")
+                If String.Compare(Keyword("Integrated Security"), "SSPI", True) <> 0 Then CheckAccount(file, "Logins", "Login failed for user '{0}'.")
+            Else
+                file = JetFile(DataSource)
+                If Keyword("Jet OLEDB:System database") <> "" Then CheckAccount(JetFile(Keyword("Jet OLEDB:System database")), "Users", "Not a valid account name or password.")
+            End If
             Sqlite = New SqliteConnection("Data Source=" & file)
             Sqlite.Open()
         End Sub
@@ -132,18 +139,18 @@ Namespace Global.System.Data.OleDb
             Return Nothing
         End Function
 
-        ''' <summary>Jet refuses a user ID and password that the workgroup file does not hold.</summary>
-        Private Sub CheckAccount(ByVal workgroupFile As String)
+        ''' <summary>Jet and SQL Server refuse a user ID and password that the table does not hold.</summary>
+        Private Sub CheckAccount(ByVal accountsFile As String, ByVal table As String, ByVal refusal As String)
             Dim userId As String = Keyword("User ID")
             If userId = "" Then userId = "Admin"
-            Using workgroup As New SqliteConnection("Data Source=" & workgroupFile)
+            Using workgroup As New SqliteConnection("Data Source=" & accountsFile)
                 workgroup.Open()
                 Dim cmd As SqliteCommand = workgroup.CreateCommand()
-                cmd.CommandText = "SELECT Password FROM Users WHERE UserName = ? COLLATE NOCASE"
+                cmd.CommandText = "SELECT Password FROM " & table & " WHERE UserName = ? COLLATE NOCASE"
                 cmd.Parameters.Add(New SqliteParameter(DbType.String, CObj(userId)))
                 Dim password As Object = cmd.ExecuteScalar()
                 If password Is Nothing OrElse CStr(password) <> Keyword("Password") Then
-                    Throw New OleDbException("Not a valid account name or password.")
+                    Throw New OleDbException(String.Format(refusal, userId))
                 End If
             End Using
         End Sub
