@@ -51,6 +51,8 @@ Partial Class Form5
         'DataGrid1
         '
         Me.DataGrid1.DataMember = ""
+        'an (empty) source from the start: Mono's DataGrid fails on losing focus without one
+        Me.DataGrid1.DataSource = Me.DsSalesbyCategory1.Tables("Sales by Category")
         Me.DataGrid1.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.DataGrid1.Location = New System.Drawing.Point(0, 84)
         Me.DataGrid1.Name = "DataGrid1"
