@@ -1,7 +1,8 @@
 -- A small Northwind: the tables and rows the parts read, with Access's column types. The run
 -- folder's Northwind.mdb (an SQLite file) is made from this; OrderID and the ShipperID of
--- VBDotNetShippers number themselves, as Access autonumbers do.
-CREATE TABLE Categories (CategoryID INT PRIMARY KEY, CategoryName VARCHAR(15) NOT NULL, Description MEMO, Picture LONGBINARY);
+-- VBDotNetShippers number themselves, as Access autonumbers do. As in Access, text compares
+-- without regard to case, and the relationships among the tables hold.
+CREATE TABLE Categories (CategoryID INT PRIMARY KEY, CategoryName VARCHAR(15) COLLATE NOCASE NOT NULL, Description MEMO COLLATE NOCASE, Picture LONGBINARY);
 INSERT INTO Categories (CategoryID, CategoryName, Description) VALUES
  (1, 'Beverages', 'Soft drinks, coffees, teas, beers, and ales'),
  (2, 'Condiments', 'Sweet and savory sauces, relishes, spreads, and seasonings'),
@@ -12,7 +13,7 @@ INSERT INTO Categories (CategoryID, CategoryName, Description) VALUES
  (7, 'Produce', 'Dried fruit and bean curd'),
  (8, 'Seafood', 'Seaweed and fish');
 
-CREATE TABLE Customers (CustomerID VARCHAR(5) PRIMARY KEY, CompanyName VARCHAR(40) NOT NULL, ContactName VARCHAR(30), City VARCHAR(15), Country VARCHAR(15), Phone VARCHAR(24));
+CREATE TABLE Customers (CustomerID VARCHAR(5) COLLATE NOCASE PRIMARY KEY, CompanyName VARCHAR(40) COLLATE NOCASE NOT NULL, ContactName VARCHAR(30) COLLATE NOCASE, City VARCHAR(15) COLLATE NOCASE, Country VARCHAR(15) COLLATE NOCASE, Phone VARCHAR(24) COLLATE NOCASE);
 INSERT INTO Customers VALUES
  ('ALFKI', 'Alfreds Futterkiste', 'Maria Anders', 'Berlin', 'Germany', '030-0074321'),
  ('ANATR', 'Ana Trujillo Emparedados y helados', 'Ana Trujillo', 'Mexico D.F.', 'Mexico', '(5) 555-4729'),
@@ -35,7 +36,7 @@ INSERT INTO Customers VALUES
  ('WELLI', 'Wellington Importadora', 'Paula Parente', 'Resende', 'Brazil', '(14) 555-8122');
 
 -- Photo names the picture file in the Office samples folder.
-CREATE TABLE Employees (EmployeeID INT PRIMARY KEY, LastName VARCHAR(20) NOT NULL, FirstName VARCHAR(10) NOT NULL, Title VARCHAR(30), HomePhone VARCHAR(24), Photo VARCHAR(255));
+CREATE TABLE Employees (EmployeeID INT PRIMARY KEY, LastName VARCHAR(20) COLLATE NOCASE NOT NULL, FirstName VARCHAR(10) COLLATE NOCASE NOT NULL, Title VARCHAR(30) COLLATE NOCASE, HomePhone VARCHAR(24) COLLATE NOCASE, Photo VARCHAR(255) COLLATE NOCASE);
 INSERT INTO Employees VALUES
  (1, 'Davolio', 'Nancy', 'Sales Representative', '(206) 555-9857', 'EmpID1.bmp'),
  (2, 'Fuller', 'Andrew', 'Vice President, Sales', '(206) 555-9482', 'EmpID2.bmp'),
@@ -47,13 +48,13 @@ INSERT INTO Employees VALUES
  (8, 'Callahan', 'Laura', 'Inside Sales Coordinator', '(206) 555-1189', 'EmpID8.bmp'),
  (9, 'Dodsworth', 'Anne', 'Sales Representative', '(71) 555-4444', 'EmpID9.bmp');
 
-CREATE TABLE Shippers (ShipperID INT PRIMARY KEY, CompanyName VARCHAR(40) NOT NULL, Phone VARCHAR(24));
+CREATE TABLE Shippers (ShipperID INT PRIMARY KEY, CompanyName VARCHAR(40) COLLATE NOCASE NOT NULL, Phone VARCHAR(24) COLLATE NOCASE);
 INSERT INTO Shippers VALUES (1, 'Speedy Express', '(503) 555-9831'), (2, 'United Package', '(503) 555-3199'), (3, 'Federal Shipping', '(503) 555-9931');
 
-CREATE TABLE VBDotNetShippers (ShipperID INTEGER PRIMARY KEY, CompanyName VARCHAR(40) NOT NULL, Phone VARCHAR(24));
+CREATE TABLE VBDotNetShippers (ShipperID INTEGER PRIMARY KEY, CompanyName VARCHAR(40) COLLATE NOCASE NOT NULL, Phone VARCHAR(24) COLLATE NOCASE);
 INSERT INTO VBDotNetShippers SELECT * FROM Shippers;
 
-CREATE TABLE Products (ProductID INT PRIMARY KEY, ProductName VARCHAR(40) NOT NULL, CategoryID INT, QuantityPerUnit VARCHAR(20), UnitPrice CURRENCY, UnitsInStock SMALLINT, Discontinued YESNO);
+CREATE TABLE Products (ProductID INT PRIMARY KEY, ProductName VARCHAR(40) COLLATE NOCASE NOT NULL, CategoryID INT REFERENCES Categories, QuantityPerUnit VARCHAR(20) COLLATE NOCASE, UnitPrice CURRENCY, UnitsInStock SMALLINT, Discontinued YESNO);
 INSERT INTO Products VALUES
  (2, 'Chang', 1, '24 - 12 oz bottles', 19, 17, 0),
  (5, 'Chef Anton''s Gumbo Mix', 2, '36 boxes', 21.35, 0, 1),
@@ -100,7 +101,7 @@ INSERT INTO Products VALUES
  (76, 'Lakkalikoori', 1, '500 ml', 18, 57, 0),
  (77, 'Original Frankfurter grune Sosse', 2, '12 boxes', 13, 32, 0);
 
-CREATE TABLE Orders (OrderID INTEGER PRIMARY KEY, CustomerID VARCHAR(5), EmployeeID INT, OrderDate DATETIME, RequiredDate DATETIME, ShippedDate DATETIME, ShipVia INT, Freight CURRENCY, ShipName VARCHAR(40), ShipCity VARCHAR(15), ShipCountry VARCHAR(15));
+CREATE TABLE Orders (OrderID INTEGER PRIMARY KEY, CustomerID VARCHAR(5) COLLATE NOCASE REFERENCES Customers, EmployeeID INT REFERENCES Employees, OrderDate DATETIME, RequiredDate DATETIME, ShippedDate DATETIME, ShipVia INT REFERENCES Shippers, Freight CURRENCY, ShipName VARCHAR(40) COLLATE NOCASE, ShipCity VARCHAR(15) COLLATE NOCASE, ShipCountry VARCHAR(15) COLLATE NOCASE);
 INSERT INTO Orders VALUES
  (10248, 'VINET', 5, '1996-07-04 00:00:00', '1996-08-01 00:00:00', '1996-07-16 00:00:00', 3, 32.38, 'Vins et alcools Chevalier', 'Reims', 'France'),
  (10249, 'TOMSP', 6, '1996-07-05 00:00:00', '1996-08-16 00:00:00', '1996-07-10 00:00:00', 1, 11.61, 'Toms Spezialitaten', 'Munster', 'Germany'),
@@ -127,7 +128,7 @@ INSERT INTO Orders VALUES
 
 -- Columns in this order: the parts read UnitPrice, Quantity and Discount as columns 2, 3 and 4.
 -- OrderID INTEGER, as in Orders (Int64 both), so a relation can join them.
-CREATE TABLE [Order Details] (OrderID INTEGER NOT NULL, ProductID INT NOT NULL, UnitPrice CURRENCY NOT NULL, Quantity SMALLINT NOT NULL, Discount REAL NOT NULL, PRIMARY KEY (OrderID, ProductID));
+CREATE TABLE [Order Details] (OrderID INTEGER NOT NULL REFERENCES Orders, ProductID INT NOT NULL REFERENCES Products, UnitPrice CURRENCY NOT NULL, Quantity SMALLINT NOT NULL, Discount REAL NOT NULL, PRIMARY KEY (OrderID, ProductID));
 INSERT INTO [Order Details] VALUES
  (10248, 11, 14, 12, 0), (10248, 42, 9.8, 10, 0), (10248, 72, 34.8, 5, 0),
  (10249, 14, 18.6, 9, 0), (10249, 51, 42.4, 40, 0),

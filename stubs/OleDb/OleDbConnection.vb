@@ -96,6 +96,9 @@ Namespace Global.System.Data.OleDb
             End If
             Sqlite = New SqliteConnection("Data Source=" & file)
             Sqlite.Open()
+            ' Jet keeps the database's relationships: SQLite enforces them only when asked, per connection.
+            Dim relationships As New SqliteCommand("PRAGMA foreign_keys = ON", Sqlite)
+            relationships.ExecuteNonQuery()
         End Sub
 
         Public Overrides Sub Close()

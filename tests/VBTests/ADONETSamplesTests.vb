@@ -76,11 +76,11 @@ Public Class ADONETSamplesTests
     End Sub
 
     <Fact>
-    Public Sub DynamicDataAccessListsTheCustomersOfTheCountryTypedOrAllWhenBlank()
+    Public Sub DynamicDataAccessListsTheCustomersOfTheCountryTypedInAnyCaseOrAllWhenBlank()
         Using form As New Form3()
             form.Show()
             Dim list As ListBox = CType(Dialogs.Control(form, "ListBox1"), ListBox)
-            Dialogs.Control(form, "TextBox1").Text = "Germany"
+            Dialogs.Control(form, "TextBox1").Text = "germany"
             Dialogs.Click(form, "Button1")
             Assert.Equal({"ALFKI, Alfreds Futterkiste", "OTTIK, Ottilies Kaseladen", "TOMSP, Toms Spezialitaten"}, list.Items.Cast(Of String))
             Dialogs.Control(form, "TextBox1").Text = ""

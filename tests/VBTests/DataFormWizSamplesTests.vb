@@ -80,6 +80,19 @@ Public Class DataFormWizSamplesTests
         End Try
     End Sub
 
+    ''' <summary>The database keeps Order Details' relationship to Orders: an order with lines stays, and so do its lines.</summary>
+    <Fact>
+    Public Sub DeletingAnOrderThatHasLinesIsRefused()
+        Dim shown As List(Of String) = Open("LinkLabel1", Sub(f)
+                                                              Dialogs.Click(f, "btnLoad")
+                                                              Dialogs.Click(f, "btnDelete")
+                                                              Dialogs.Click(f, "btnUpdate")
+                                                          End Sub)
+        Assert.Equal(2, shown.Count)
+        Assert.Contains("FOREIGN KEY constraint failed", shown(1))
+        Assert.Equal({1L, 3L}, {Scalar(Northwind, "SELECT COUNT(*) FROM Orders WHERE OrderID = ?", 10248), Scalar(Northwind, "SELECT COUNT(*) FROM [Order Details] WHERE OrderID = ?", 10248)})
+    End Sub
+
     <Fact>
     Public Sub GridLoadsSavesUpdatedFreightAndCancelsTheRest()
         Dim seen As New List(Of Object)
