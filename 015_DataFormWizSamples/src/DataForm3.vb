@@ -20,9 +20,6 @@ Public Class DataForm3
         Dim da As New OleDbDataAdapter("SELECT OrderID, CustomerID, OrderDate, Freight FROM Orders", DataForm1.NorthwindConnection)
 
         Try
-            ' Both key columns Integer, so that the relation can join them.
-            objDataSet.Tables.Add("Orders").Columns.Add("OrderID", GetType(Integer))
-            objDataSet.Tables.Add("Order Details").Columns.Add("OrderID", GetType(Integer))
             da.Fill(objDataSet, "Orders")
             da.SelectCommand.CommandText = "SELECT OrderID, ProductID, UnitPrice, Quantity, Discount FROM [Order Details]"
             da.Fill(objDataSet, "Order Details")

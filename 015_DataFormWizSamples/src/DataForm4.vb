@@ -20,9 +20,6 @@ Public Class DataForm4
         Dim da As New OleDbDataAdapter("SELECT OrderID, CustomerID, OrderDate, Freight FROM Orders", DataForm1.NorthwindConnection)
 
         Try
-            ' Both key columns Integer, so that the relation can join them.
-            objDataSet.Tables.Add("Orders").Columns.Add("OrderID", GetType(Integer))
-            objDataSet.Tables.Add("Order Totals").Columns.Add("OrderID", GetType(Integer))
             da.Fill(objDataSet, "Orders")
             da.SelectCommand.CommandText = "SELECT OrderID, ROUND(SUM(UnitPrice * Quantity * (1 - Discount)), 2) AS OrderTotal FROM [Order Details] GROUP BY OrderID"
             da.Fill(objDataSet, "Order Totals")

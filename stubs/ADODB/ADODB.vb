@@ -9,7 +9,6 @@ Namespace ADODB
         adOpenUnspecified = -1
         adOpenForwardOnly = 0
         adOpenKeyset = 1
-        adOpenDynamic = 2
         adOpenStatic = 3
     End Enum
 
@@ -18,7 +17,6 @@ Namespace ADODB
         adLockReadOnly = 1
         adLockPessimistic = 2
         adLockOptimistic = 3
-        adLockBatchOptimistic = 4
     End Enum
 
     ''' <summary>The ADO type codes of the types that the parts list.</summary>

@@ -19,10 +19,6 @@ Namespace Global.System.Data.OleDb
         Public Sub New()
         End Sub
 
-        Public Sub New(ByVal cmdText As String)
-            m_CommandText = cmdText
-        End Sub
-
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             m_CommandText = cmdText
             m_Connection = connection

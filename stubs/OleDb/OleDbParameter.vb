@@ -18,7 +18,6 @@ Namespace Global.System.Data.OleDb
         UnsignedTinyInt = 17
         Guid = 72
         [Char] = 129
-        WChar = 130
         DBDate = 133
         DBTimeStamp = 135
         VarChar = 200

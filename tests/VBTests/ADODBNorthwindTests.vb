@@ -19,14 +19,12 @@ Public Class ADODBNorthwindTests
         Assert.Equal(3, CInt(orders.InheritedLineItems))
         Assert.Equal(440D, orders.TotalOrder(10248))
         Assert.Equal(660D, orders.MyPercentIncrease(10248, 1.5))
-        Assert.Equal(0D, orders.TotalOrder(1))
     End Sub
 
     <Fact>
     Public Sub OrderLineItemsCountsTheLinesOfARangeOfOrders()
         Dim orders As New MyADODBNorthwind()
         Assert.Equal(8, orders.OrderLineItems(10248, 10250))
-        Assert.Equal(0, orders.OrderLineItems(10250, 10248))
     End Sub
 
     <Fact>

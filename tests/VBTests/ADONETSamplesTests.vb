@@ -77,50 +77,50 @@ Public Class ADONETSamplesTests
 
     <Fact>
     Public Sub DynamicDataAccessListsTheCustomersOfTheCountryTypedInAnyCaseOrAllWhenBlank()
-        Using form As New Form3()
-            form.Show()
-            Dim list As ListBox = CType(Dialogs.Control(form, "ListBox1"), ListBox)
-            Dialogs.Control(form, "TextBox1").Text = "germany"
-            Dialogs.Click(form, "Button1")
-            Assert.Equal({"ALFKI, Alfreds Futterkiste", "OTTIK, Ottilies Kaseladen", "TOMSP, Toms Spezialitaten"}, list.Items.Cast(Of String))
-            Dialogs.Control(form, "TextBox1").Text = ""
-            Dialogs.Click(form, "Button1")
-            Assert.Equal(CLng(Scalar(Northwind, "SELECT COUNT(*) FROM Customers")), list.Items.Count)
-        End Using
+        Dialogs.Open(Of Form1)("LinkLabel2",
+            Sub(form)
+                Dim list As ListBox = CType(Dialogs.Control(form, "ListBox1"), ListBox)
+                Dialogs.Control(form, "TextBox1").Text = "germany"
+                Dialogs.Click(form, "Button1")
+                Assert.Equal({"ALFKI, Alfreds Futterkiste", "OTTIK, Ottilies Kaseladen", "TOMSP, Toms Spezialitaten"}, list.Items.Cast(Of String))
+                Dialogs.Control(form, "TextBox1").Text = ""
+                Dialogs.Click(form, "Button1")
+                Assert.Equal(CLng(Scalar(Northwind, "SELECT COUNT(*) FROM Customers")), list.Items.Count)
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub DynamicDataManipulationInsertsUpdatesAndDeletesTheCustomerTyped()
-        Using boxes As New Dialogs(), form As New Form4()
-            form.Show()
-            Dim list As ListBox = CType(Dialogs.Control(form, "ListBox1"), ListBox)
-            Try
-                Dialogs.Control(form, "TextBox1").Text = "DYNAM"
-                Dialogs.Control(form, "TextBox2").Text = "Dynamic Traders"
-                Dialogs.Click(form, "Button1")
-                Assert.Equal("Dynamic Traders", Name("DYNAM"))
-                Assert.Equal("DYNAM, Dynamic Traders", list.SelectedItem)
-                Dialogs.Control(form, "TextBox2").Text = "Dynamic Traders Ltd"
-                Dialogs.Click(form, "Button2")
-                Assert.Equal("Dynamic Traders Ltd", Name("DYNAM"))
-                Assert.Equal("DYNAM, Dynamic Traders Ltd", list.SelectedItem)
-                Dialogs.Click(form, "Button3")
-                Assert.Null(Name("DYNAM"))
-                Assert.Equal(-1, list.SelectedIndex)
-                Dialogs.Click(form, "Button3")
-                Assert.Equal({"INSERT INTO Customers (CustomerID, CompanyName) VALUES (?, ?)" & vbCr & "1 row(s) affected.",
-                              "UPDATE Customers SET CompanyName = ? WHERE CustomerID = ?" & vbCr & "1 row(s) affected.",
-                              "DELETE FROM Customers WHERE CustomerID = ?" & vbCr & "1 row(s) affected.",
-                              "DELETE FROM Customers WHERE CustomerID = ?" & vbCr & "0 row(s) affected."}, boxes.Shown)
-            Finally
-                Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = 'DYNAM'")
-            End Try
-        End Using
+        Try
+            Dim shown As List(Of String) = Dialogs.Open(Of Form1)("LinkLabel3",
+                Sub(form)
+                    Dim list As ListBox = CType(Dialogs.Control(form, "ListBox1"), ListBox)
+                    Dialogs.Control(form, "TextBox1").Text = "DYNAM"
+                    Dialogs.Control(form, "TextBox2").Text = "Dynamic Traders"
+                    Dialogs.Click(form, "Button1")
+                    Assert.Equal("Dynamic Traders", Name("DYNAM"))
+                    Assert.Equal("DYNAM, Dynamic Traders", list.SelectedItem)
+                    Dialogs.Control(form, "TextBox2").Text = "Dynamic Traders Ltd"
+                    Dialogs.Click(form, "Button2")
+                    Assert.Equal("Dynamic Traders Ltd", Name("DYNAM"))
+                    Assert.Equal("DYNAM, Dynamic Traders Ltd", list.SelectedItem)
+                    Dialogs.Click(form, "Button3")
+                    Assert.Null(Name("DYNAM"))
+                    Assert.Equal(-1, list.SelectedIndex)
+                    Dialogs.Click(form, "Button3")
+                End Sub)
+            Assert.Equal({"Form4", "INSERT INTO Customers (CustomerID, CompanyName) VALUES (?, ?)" & vbCr & "1 row(s) affected.",
+                          "UPDATE Customers SET CompanyName = ? WHERE CustomerID = ?" & vbCr & "1 row(s) affected.",
+                          "DELETE FROM Customers WHERE CustomerID = ?" & vbCr & "1 row(s) affected.",
+                          "DELETE FROM Customers WHERE CustomerID = ?" & vbCr & "0 row(s) affected."}, shown)
+        Finally
+            Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = ?", "DYNAM")
+        End Try
     End Sub
 
     <Fact>
     Public Sub ShowDas1GivesTheTableNameItsColumnsAndKeyThenTheRowsInBoxesOf35()
-        Scalar(Northwind, "INSERT INTO Customers (CustomerID, CompanyName) SELECT substr(CustomerID, 1, 4) || '9', CompanyName FROM Customers")
+        Scalar(Northwind, "INSERT INTO Customers (CustomerID, CompanyName) SELECT substr(CustomerID, 1, 4) || ?, CompanyName FROM Customers", "9")
         Try
             Using boxes As New Dialogs(), form As New Form5()
                 form.Show()
@@ -134,7 +134,7 @@ Public Class ADONETSamplesTests
                 Assert.Equal("Column values in groups of 35 rows or less", boxes.Titles(3))
             End Using
         Finally
-            Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID LIKE '____9'")
+            Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID LIKE ?", "____9")
         End Try
     End Sub
 
@@ -156,8 +156,8 @@ Public Class ADONETSamplesTests
                 Dialogs.Click(form, "Button" & insertButton + 3)
                 Assert.Equal(alfki, Name("ALFKI"))
             Finally
-                Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = 'MYCOM'")
-                Scalar(Northwind, "UPDATE Customers SET CompanyName = ? WHERE CustomerID = 'ALFKI'", alfki)
+                Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = ?", "MYCOM")
+                Scalar(Northwind, "UPDATE Customers SET CompanyName = ? WHERE CustomerID = ?", alfki, "ALFKI")
             End Try
         End Using
     End Sub
@@ -175,7 +175,7 @@ Public Class ADONETSamplesTests
                 Dialogs.Click(form, "Button2")
                 Assert.Equal("SampleCompany.example", Name("MYCOM"))
             Finally
-                Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = 'MYCOM'")
+                Scalar(Northwind, "DELETE FROM Customers WHERE CustomerID = ?", "MYCOM")
             End Try
         End Using
     End Sub

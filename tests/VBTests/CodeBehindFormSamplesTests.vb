@@ -37,18 +37,12 @@ Public Class CodeBehindFormSamplesTests
 
     <Fact>
     Public Sub Form1WritesADebugLineForEachStepOfItsLife()
-        Dim lines As New StringWriter()
-        Dim listener As New TextWriterTraceListener(lines)
-        Debug.Listeners.Add(listener)
-        Try
-            Dim form As New Form1()
-            form.Show()
-            form.Close()
-        Finally
-            Debug.Listeners.Remove(listener)
-        End Try
-        Assert.Equal("from Sub New|from Form1 Load event|from Form1 Closing event|from Form1 Closed event|from Sub Dispose|",
-                     lines.ToString().Replace(Environment.NewLine, "|"))
+        Assert.Equal({"from Sub New", "from Form1 Load event", "from Form1 Closing event", "from Form1 Closed event", "from Sub Dispose"},
+                     Dialogs.DebugLines(Sub()
+                                            Dim form As New Form1()
+                                            form.Show()
+                                            form.Close()
+                                        End Sub))
     End Sub
 
     <Fact>

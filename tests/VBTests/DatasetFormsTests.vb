@@ -51,14 +51,14 @@ Public Class DatasetFormsTests
 
     <Fact>
     Public Sub DeleteRemovesTheShownRow()
-        Scalar(Northwind, "INSERT INTO VBDotNetShippers (CompanyName, Phone) VALUES ('Gone Freight', '1')")
+        Scalar(Northwind, "INSERT INTO VBDotNetShippers (CompanyName, Phone) VALUES (?, ?)", "Gone Freight", "1")
         Dim added As Object = Scalar(Northwind, "SELECT MAX(ShipperID) FROM VBDotNetShippers")
         Using form As New Form3()
             form.Show()
             Dialogs.Click(form, "Button4")
             Dialogs.Click(form, "Button7")
             Assert.Equal(0L, Scalar(Northwind, "SELECT COUNT(*) FROM VBDotNetShippers WHERE ShipperID = ?", added))
-            Assert.Equal(1L, Scalar(Northwind, "SELECT COUNT(*) FROM VBDotNetShippers WHERE ShipperID = 1"))
+            Assert.Equal(1L, Scalar(Northwind, "SELECT COUNT(*) FROM VBDotNetShippers WHERE ShipperID = ?", 1))
         End Using
     End Sub
 
@@ -74,7 +74,7 @@ Public Class DatasetFormsTests
                 Dialogs.Click(form, "Button8")
                 Assert.Equal({before(0), before(1), "(555) 000-0000"}, Shipper(2))
             Finally
-                Scalar(Northwind, "UPDATE VBDotNetShippers SET Phone = ? WHERE ShipperID = 2", before(2))
+                Scalar(Northwind, "UPDATE VBDotNetShippers SET Phone = ? WHERE ShipperID = ?", before(2), 2)
             End Try
         End Using
     End Sub
@@ -115,11 +115,11 @@ Public Class DatasetFormsTests
     ''' <summary>A detail line without its order breaks OrdersOrder_x0020_Details: Typed drops it and fills again.</summary>
     <Fact>
     Public Sub TypedReportsDespiteADetailLineWithoutItsOrder()
-        Scalar(Northwind, "INSERT INTO [Order Details] VALUES (99990, 11, 1, 1, 0)")
+        Scalar(Northwind, "INSERT INTO [Order Details] VALUES (?, ?, ?, ?, ?)", 99990, 11, 1, 1, 0)
         Try
             Assert.Equal({From10248}, Report("Button2", "10248"))
         Finally
-            Scalar(Northwind, "DELETE FROM [Order Details] WHERE OrderID = 99990")
+            Scalar(Northwind, "DELETE FROM [Order Details] WHERE OrderID = ?", 99990)
         End Try
     End Sub
 End Class

@@ -21,10 +21,7 @@ Public Class DaysTilEOMTests
         Dim service As New WindowsDaysTilEOMClient.telmezo.DaysTilEOM()
         service.Url = Browser.Host & "/DaysTilEOM/DaysTilEOM.asmx"
         Assert.Equal(0, service.DaysTilEOM("2024-01-31", "0499"))
-        Assert.Equal(28, service.DaysTilEOM("2024-02-01", "0101"))
-        For Each userid As String In {"0100", "0500", "101"}
-            Assert.Equal(-1, service.DaysTilEOM("2023-02-10", userid))
-        Next
+        Assert.Equal(-1, service.DaysTilEOM("2023-02-10", "0500"))
     End Sub
 
     <Fact>

@@ -98,6 +98,43 @@ Public NotInheritable Class Dialogs
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
+    ''' <summary>
+    ''' Follows a link of a program's menu form, as its user does, and runs use on the modal form that
+    ''' opens, which is then closed. Returns the boxes and forms shown, that form first.
+    ''' </summary>
+    Public Shared Function Open(Of Menu As {Form, New})(ByVal link As String, ByVal use As Action(Of Form)) As List(Of String)
+        Dim failure As Exception = Nothing
+        Dim answer As Action(Of Form) = Sub(form)
+                                            Try
+                                                use(form)
+                                            Catch e As Exception
+                                                failure = e
+                                            Finally
+                                                form.Close()
+                                                If form.Visible Then form.Dispose() 'closing is refused while a box fails validation
+                                            End Try
+                                        End Sub
+        Using boxes As New Dialogs(answer), shown As New Menu()
+            shown.Show()
+            Follow(shown, link)
+            If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+            Return boxes.Shown
+        End Using
+    End Function
+
+    ''' <summary>What the part wrote with Debug.WriteLine while work ran, a line each.</summary>
+    Public Shared Function DebugLines(ByVal work As Action) As String()
+        Dim lines As New IO.StringWriter()
+        Dim listener As New TextWriterTraceListener(lines)
+        Debug.Listeners.Add(listener)
+        Try
+            work()
+        Finally
+            Debug.Listeners.Remove(listener)
+        End Try
+        Return lines.ToString().Replace(Chr(13) & Environment.NewLine, Environment.NewLine).Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ''' <summary>Runs a program from its start (Sub Main), as its user starts it, with the arguments given.</summary>
     Public Shared Sub Start(ByVal program As String, ParamArray args As String())
         Dim main As MethodInfo = Assembly.Load(program).EntryPoint

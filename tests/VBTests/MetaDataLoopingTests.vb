@@ -1,21 +1,7 @@
-Imports System.IO
 Imports MetaDataLooping
 
 ''' <summary>033 over 029's DsDataTypes.</summary>
 Public Class MetaDataLoopingTests
-    ''' <summary>What the button wrote with Debug.WriteLine, a line each.</summary>
-    Private Shared Function DebugLines(ByVal form As Form, ByVal button As String) As String()
-        Dim lines As New StringWriter()
-        Dim listener As New TextWriterTraceListener(lines)
-        Debug.Listeners.Add(listener)
-        Try
-            Dialogs.Click(form, button)
-        Finally
-            Debug.Listeners.Remove(listener)
-        End Try
-        Return lines.ToString().Replace(Chr(13) & Environment.NewLine, Environment.NewLine).Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
-
     <Fact>
     Public Sub ListTablesShowsOnlyTheUserTables()
         Using boxes As New Dialogs(), form As New Form1()
@@ -31,7 +17,7 @@ Public Class MetaDataLoopingTests
     Public Sub ListDataTypesWritesTheCategoriesColumnsAdoTypes()
         Using form As New Form1()
             form.Show()
-            Assert.Equal({"CategoryID; 3", "CategoryName; 202", "Description; 203", "Picture; 205"}, DebugLines(form, "Button2"))
+            Assert.Equal({"CategoryID; 3", "CategoryName; 202", "Description; 203", "Picture; 205"}, Dialogs.DebugLines(Sub() Dialogs.Click(form, "Button2")))
         End Using
     End Sub
 
@@ -39,7 +25,7 @@ Public Class MetaDataLoopingTests
     Public Sub ListDataTypeNamesWritesTheAdoThenTheDotNetTypes()
         Using form As New Form1()
             form.Show()
-            Dim lines As String() = DebugLines(form, "Button3")
+            Dim lines As String() = Dialogs.DebugLines(Sub() Dialogs.Click(form, "Button3"))
             Assert.Equal(30, lines.Length)
             Assert.Equal({"autonumber; adInteger", "byte; adUnsignedTinyInt", "currency; adCurrency"}, lines.Take(3))
             Assert.Equal("replicationid; adGuid", lines(11))

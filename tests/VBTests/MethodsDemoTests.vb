@@ -19,7 +19,7 @@ Public Class MethodsDemoTests
         Using boxes As New Dialogs(DialogResult.No)
             Call New MyArraySubAndFunctionMethods("Shippers", 1).ChangeShippersName("Changed", 3)
         End Using
-        Assert.Equal("Federal Shipping", Scalar(Northwind, "SELECT CompanyName FROM Shippers WHERE ShipperID = 3"))
+        Assert.Equal("Federal Shipping", Scalar(Northwind, "SELECT CompanyName FROM Shippers WHERE ShipperID = ?", 3))
     End Sub
 
     <Fact>

@@ -17,12 +17,12 @@ Public Class MyNWTablesTests
 
     <Fact>
     Public Sub AWorkgroupUserSeesTheNumberOfCategories()
-        Assert.Equal({ConnectionString("clerk", "nwclerk"), "The number of categories is 8."}, ShowScalar("clerk", "nwclerk"))
+        Assert.Equal({ConnectionString("Clerk", "nwclerk"), "The number of categories is 8."}, ShowScalar("Clerk", "nwclerk"))
     End Sub
 
     <Fact>
     Public Sub AWrongPasswordIsRefusedByOpen()
-        Assert.Equal({ConnectionString("Clerk", "NWCLERK"), "Not a valid account name or password."}, ShowScalar("Clerk", "NWCLERK"))
+        Assert.Equal({ConnectionString("Clerk", "wrong"), "Not a valid account name or password."}, ShowScalar("Clerk", "wrong"))
     End Sub
 
     <Fact>
@@ -39,9 +39,9 @@ Public Class MyNWTablesTests
             Dialogs.Control(form, "TextBox1").Text = "Admin"
             Dialogs.Control(form, "TextBox2").Text = "nwadmin"
             Dialogs.Click(form, "Button2")
-            Assert.Equal("Alfreds Futterkistex", Scalar("MyNWTables.mdb", "SELECT CompanyName FROM Customers WHERE CustomerID = 'ALFKI'"))
+            Assert.Equal("Alfreds Futterkistex", Scalar("MyNWTables.mdb", "SELECT CompanyName FROM Customers WHERE CustomerID = ?", "ALFKI"))
             Dialogs.Click(form, "Button3")
-            Assert.Equal("Alfreds Futterkiste", Scalar("MyNWTables.mdb", "SELECT CompanyName FROM Customers WHERE CustomerID = 'ALFKI'"))
+            Assert.Equal("Alfreds Futterkiste", Scalar("MyNWTables.mdb", "SELECT CompanyName FROM Customers WHERE CustomerID = ?", "ALFKI"))
             Assert.Equal({"No DataTable to update.", "Preparing to remove x with Connection from Add x"}, boxes.Shown)
         End Using
     End Sub

@@ -2,26 +2,6 @@ Imports NavigationandAssignment
 
 ''' <summary>027's menu and forms over 011's DsSalesbyCategory.</summary>
 Public Class NavigationandAssignmentTests
-    ''' <summary>Follows a menu link and runs use on the modal form it opens; the form is then closed.</summary>
-    Private Shared Sub Open(ByVal link As String, ByVal use As Action(Of Form))
-        Dim failure As Exception = Nothing
-        Dim answer As Action(Of Form) = Sub(form)
-                                            Try
-                                                use(form)
-                                            Catch e As Exception
-                                                failure = e
-                                            Finally
-                                                form.Close()
-                                                If form.Visible Then form.Dispose() 'closing is refused while a box fails validation
-                                            End Try
-                                        End Sub
-        Using boxes As New Dialogs(answer), menu As New Form1()
-            menu.Show()
-            Dialogs.Follow(menu, link)
-        End Using
-        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
-    End Sub
-
     ''' <summary>The named controls' texts, joined by "|".</summary>
     Private Shared Function Texts(ByVal form As Form, ParamArray names As String()) As String
         Return String.Join("|", names.Select(Function(name) Dialogs.Control(form, name).Text))
@@ -64,7 +44,7 @@ Public Class NavigationandAssignmentTests
     <Fact>
     Public Sub TextBoxNavigationMovesThroughTheSalesRows()
         Dim seen As String() = Nothing
-        Open("LinkLabel1", Sub(form) seen = Navigate(form, "Button4", "Button2", "Button1", "Button3"))
+        Dialogs.Open(Of Form1)("LinkLabel1", Sub(form) seen = Navigate(form, "Button4", "Button2", "Button1", "Button3"))
         Assert.Equal({"Seafood|Nord-Ost Matjeshering|372.6", "Meat/Poultry|Thuringer Rostbratwurst|2079",
                       "Beverages|Steeleye Stout|504", "Condiments|Louisiana Fiery Hot Pepper Sauce|336"}, seen)
     End Sub
@@ -72,12 +52,13 @@ Public Class NavigationandAssignmentTests
     <Fact>
     Public Sub FormattingShowsProductSalesAsCurrency()
         Dim seen As New List(Of String)
-        Open("LinkLabel2", Sub(form)
-                               seen.AddRange(Navigate(form, "Button1", "Button4", "Button2"))
-                               Dialogs.Control(form, "TextBox3").Select()
-                               Dialogs.Control(form, "TextBox3").Text = "$2,100.50" 'an edit is read back from currency
-                               seen.AddRange(Navigate(form, "Button3", "Button2"))
-                           End Sub)
+        Dialogs.Open(Of Form1)("LinkLabel2",
+            Sub(form)
+                seen.AddRange(Navigate(form, "Button1", "Button4", "Button2"))
+                Dialogs.Control(form, "TextBox3").Select()
+                Dialogs.Control(form, "TextBox3").Text = "$2,100.50" 'an edit is read back from currency
+                seen.AddRange(Navigate(form, "Button3", "Button2"))
+            End Sub)
         Assert.Equal({"Beverages|Steeleye Stout|$504.00", "Seafood|Nord-Ost Matjeshering|$372.60", "Meat/Poultry|Thuringer Rostbratwurst|$2,079.00",
                       "Seafood|Nord-Ost Matjeshering|$372.60", "Meat/Poultry|Thuringer Rostbratwurst|$2,100.50"}, seen)
     End Sub
@@ -85,43 +66,46 @@ Public Class NavigationandAssignmentTests
     <Fact>
     Public Sub ChoosingAProductMovesTheTextBoxesToItsRow()
         Dim seen As New List(Of String)
-        Open("LinkLabel3", Sub(form)
-                               seen.Add(Texts(form, "ComboBox1", "TextBox1", "TextBox2"))
-                               CType(Dialogs.Control(form, "ComboBox1"), ComboBox).SelectedIndex = 5
-                               seen.Add(Texts(form, "ComboBox1", "TextBox1", "TextBox2"))
-                           End Sub)
+        Dialogs.Open(Of Form1)("LinkLabel3",
+            Sub(form)
+                seen.Add(Texts(form, "ComboBox1", "TextBox1", "TextBox2"))
+                CType(Dialogs.Control(form, "ComboBox1"), ComboBox).SelectedIndex = 5
+                seen.Add(Texts(form, "ComboBox1", "TextBox1", "TextBox2"))
+            End Sub)
         Assert.Equal({"Steeleye Stout|Beverages|504", "Pavlova|Confections|248.12"}, seen)
     End Sub
 
     <Fact>
     Public Sub LoadGridFillsSalesByCategoryAndTheRadioButtonsSwitchAlternateRowsToCyanAndBack()
         Dim seen As New List(Of Object)
-        Open("LinkLabel4", Sub(form)
-                               Dim grid As DataGrid = CType(Dialogs.Control(form, "DataGrid1"), DataGrid)
-                               Dim own As Color = grid.AlternatingBackColor
-                               Dialogs.Control(form, "Button1").Select() 'a click takes the focus from the grid first
-                               Dialogs.Click(form, "Button1")
-                               Dim table As DataTable = CType(grid.DataSource, DataTable)
-                               seen.AddRange({table.TableName, table.Rows.Count, table.Rows(10)("ProductName")})
-                               CType(Dialogs.Control(form, "RadioButton1"), RadioButton).Checked = True
-                               seen.Add(grid.AlternatingBackColor)
-                               CType(Dialogs.Control(form, "RadioButton2"), RadioButton).Checked = True
-                               seen.Add(grid.AlternatingBackColor = own)
-                           End Sub)
+        Dialogs.Open(Of Form1)("LinkLabel4",
+            Sub(form)
+                Dim grid As DataGrid = CType(Dialogs.Control(form, "DataGrid1"), DataGrid)
+                Dim own As Color = grid.AlternatingBackColor
+                Dialogs.Control(form, "Button1").Select() 'a click takes the focus from the grid first
+                Dialogs.Click(form, "Button1")
+                Dim table As DataTable = CType(grid.DataSource, DataTable)
+                seen.AddRange({table.TableName, table.Rows.Count, table.Rows(10)("ProductName")})
+                CType(Dialogs.Control(form, "RadioButton1"), RadioButton).Checked = True
+                seen.Add(grid.AlternatingBackColor)
+                CType(Dialogs.Control(form, "RadioButton2"), RadioButton).Checked = True
+                seen.Add(grid.AlternatingBackColor = own)
+            End Sub)
         Assert.Equal(New Object() {"Sales by Category", 11, "Nord-Ost Matjeshering", Color.Cyan, True}, seen)
     End Sub
 
     <Fact>
     Public Sub LoadGridShowsTheDataSourcePicked()
         Dim seen As New List(Of String)
-        Open("LinkLabel5", Sub(form)
-                               For Each pick As String In {"RadioButton2", "RadioButton3", "RadioButton1", "RadioButton1"}
-                                   CType(Dialogs.Control(form, pick), RadioButton).Checked = True
-                                   Dialogs.Click(form, "Button1")
-                                   Dim table As DataTable = CType(CType(Dialogs.Control(form, "DataGrid1"), DataGrid).DataSource, DataTable)
-                                   seen.Add(table.DataSet.GetType().Name & " " & table.TableName & " " & table.Rows.Count & " " & CStr(table.Rows(0)(2)))
-                               Next
-                           End Sub)
+        Dialogs.Open(Of Form1)("LinkLabel5",
+            Sub(form)
+                For Each pick As String In {"RadioButton2", "RadioButton3", "RadioButton1", "RadioButton1"}
+                    CType(Dialogs.Control(form, pick), RadioButton).Checked = True
+                    Dialogs.Click(form, "Button1")
+                    Dim table As DataTable = CType(CType(Dialogs.Control(form, "DataGrid1"), DataGrid).DataSource, DataTable)
+                    seen.Add(table.DataSet.GetType().Name & " " & table.TableName & " " & table.Rows.Count & " " & CStr(table.Rows(0)(2)))
+                Next
+            End Sub)
         Assert.Equal({"DsSalesbyCategory1998 Sales by Category 1998 6 Lakkalikoori", "DataSet Categories 8 Soft drinks, coffees, teas, beers, and ales",
                       "DsSalesbyCategory Sales by Category 11 Steeleye Stout", "DsSalesbyCategory Sales by Category 11 Steeleye Stout"}, seen)
     End Sub
