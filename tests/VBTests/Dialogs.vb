@@ -102,7 +102,7 @@ Public NotInheritable Class Dialogs
     ''' Follows a link of a program's menu form, as its user does, and runs use on the modal form that
     ''' opens, which is then closed. Returns the boxes and forms shown, that form first.
     ''' </summary>
-    Public Shared Function Open(Of Menu As {Form, New})(ByVal link As String, ByVal use As Action(Of Form)) As List(Of String)
+    Public Shared Function Open(Of MenuForm As {Form, New})(ByVal link As String, ByVal use As Action(Of Form)) As List(Of String)
         Dim failure As Exception = Nothing
         Dim answer As Action(Of Form) = Sub(form)
                                             Try
@@ -114,9 +114,9 @@ Public NotInheritable Class Dialogs
                                                 If form.Visible Then form.Dispose() 'closing is refused while a box fails validation
                                             End Try
                                         End Sub
-        Using boxes As New Dialogs(answer), shown As New Menu()
-            shown.Show()
-            Follow(shown, link)
+        Using boxes As New Dialogs(answer), menu As New MenuForm()
+            menu.Show()
+            Follow(menu, link)
             If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
             Return boxes.Shown
         End Using
