@@ -81,6 +81,7 @@ Namespace Global.System.Data.OleDb
                 Throw New InvalidOperationException("The command needs an open and available Connection.")
             End If
             Dim cmd As SqliteCommand = m_Connection.Sqlite.CreateCommand()
+            m_Connection.Commands.Add(cmd)
             cmd.CommandText = Regex.Replace(m_CommandText, "@@IDENTITY", "last_insert_rowid()", RegexOptions.IgnoreCase)
             For Each parameter As OleDbParameter In m_Parameters
                 Dim value As Object = parameter.Value

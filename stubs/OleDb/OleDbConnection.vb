@@ -16,6 +16,8 @@ Namespace Global.System.Data.OleDb
         Private m_ConnectionString As String = ""
         ''' <summary>The open SQLite connection that the stand-in's commands run on.</summary>
         Friend Sqlite As SqliteConnection
+        ''' <summary>The SQLite commands run on it: SQLite lets the file go only once they are finished.</summary>
+        Friend ReadOnly Commands As New List(Of SqliteCommand)
 
         Public Sub New()
         End Sub
@@ -97,12 +99,17 @@ Namespace Global.System.Data.OleDb
             Sqlite = New SqliteConnection("Data Source=" & file)
             Sqlite.Open()
             ' Jet keeps the database's relationships: SQLite enforces them only when asked, per connection.
-            Dim relationships As New SqliteCommand("PRAGMA foreign_keys = ON", Sqlite)
-            relationships.ExecuteNonQuery()
+            Using relationships As New SqliteCommand("PRAGMA foreign_keys = ON", Sqlite)
+                relationships.ExecuteNonQuery()
+            End Using
         End Sub
 
         Public Overrides Sub Close()
             If Sqlite IsNot Nothing Then
+                For Each command As SqliteCommand In Commands
+                    command.Dispose()
+                Next
+                Commands.Clear()
                 Sqlite.Dispose()
                 Sqlite = Nothing
             End If
@@ -152,6 +159,7 @@ Namespace Global.System.Data.OleDb
                 cmd.CommandText = "SELECT Password FROM " & table & " WHERE UserName = ? COLLATE NOCASE"
                 cmd.Parameters.Add(New SqliteParameter(DbType.String, CObj(userId)))
                 Dim password As Object = cmd.ExecuteScalar()
+                cmd.Dispose()
                 If password Is Nothing OrElse CStr(password) <> Keyword("Password") Then
                     Throw New OleDbException(String.Format(refusal, userId))
                 End If
