@@ -68,6 +68,7 @@ Public Class Form2
                 dap2.Fill(Dataset31, "Order Details")
             Catch ex As Exception
                 MsgBox("Get help from your consultant.", , "Help")
+                Exit Sub
             End Try
             If .Relations.Count > 0 Then .Relations.Remove(.Relations(0))
             AddParentChildRelation(Dataset31, "Orders", "OrderID", "Order Details", "OrderID")
@@ -118,6 +119,8 @@ Public Class Form2
         MsgBox(buf)
     End Sub
     Function FirstRowIndex(ByVal tbl1 As DataTable) As Integer
+        ' Text that is no number, such as the "Enter OrderID" prompt, matches no order.
+        If Not IsNumeric(TextBox1.Text) Then FirstRowIndex = -1 : Exit Function
         Dim candidate As DataRow = tbl1.Rows.Find(TextBox1.Text)
         If candidate Is Nothing Then FirstRowIndex = -1 : Exit Function
         Dim c As Integer

@@ -221,9 +221,10 @@ Public Class Form3
         ' Find the record with the ShipperID value shown in TextBox1.
         Dim index As Integer = dvw1.Find(CInt(TextBox1.Text))
 
-        ' Remove the row containing the data to be deleted. The
-        ' result is a pending row deletion in the DataTable.
-        das1.Tables("Shippers").Rows(index).Delete()
+        ' Remove the row containing the data to be deleted, through the view whose index Find
+        ' gave. The result is a pending row deletion in the DataTable.
+        If index = -1 Then Exit Sub
+        dvw1(index).Delete()
 
         ' Pass the DataSet to the Update method of the DataAdapter.
         dap1.Update(das1, "Shippers")

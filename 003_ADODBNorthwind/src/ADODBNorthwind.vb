@@ -30,14 +30,19 @@ Public Class MyADODBNorthwind
             .Open(strSQL, , CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         End With
 
-        While Not rst.EOF
-            intQuantity = rst.Fields.Item("Quantity").Value
-            UnitPrice = rst.Fields.Item("UnitPrice").Value
-            Discount = rst.Fields.Item("Discount").Value
-            sngTotal = sngTotal + (intQuantity * UnitPrice * (1 - Discount))
-            lngRecords = lngRecords + 1
-            rst.MoveNext()
-        End While
+        Try
+            While Not rst.EOF
+                intQuantity = rst.Fields.Item("Quantity").Value
+                UnitPrice = rst.Fields.Item("UnitPrice").Value
+                Discount = rst.Fields.Item("Discount").Value
+                sngTotal = sngTotal + (intQuantity * UnitPrice * (1 - Discount))
+                lngRecords = lngRecords + 1
+                rst.MoveNext()
+            End While
+        Finally
+            rst.Close()
+            cnn.Close()
+        End Try
 
         ' An order with no rows gives 0.
         Return sngTotal
@@ -77,6 +82,8 @@ Public Class MyADODBNorthwind
         ' Both bounds are inclusive; if FirstOrderID exceeds SecondOrderID, no rows match and
         ' the count is 0.
         OrderLineItems = rst.RecordCount
+        rst.Close()
+        cnn.Close()
     End Function
 
 End Class

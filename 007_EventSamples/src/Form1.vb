@@ -18,6 +18,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        RemoveHandler MyWindowsTimer.Tick, AddressOf MyWindowsTimer_Tick
         AddHandler MyWindowsTimer.Tick, AddressOf MyWindowsTimer_Tick
         MyWindowsTimer.Interval = 9000
         MyWindowsTimer.Start()
@@ -32,6 +33,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        RemoveHandler MySystemTimer.Elapsed, AddressOf MySystemTimer_Elapsed
         AddHandler MySystemTimer.Elapsed, AddressOf MySystemTimer_Elapsed
         MySystemTimer.Interval = 9000.0
         MySystemTimer.Start()

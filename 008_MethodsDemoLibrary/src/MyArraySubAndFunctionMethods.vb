@@ -22,6 +22,8 @@ Public Class MyArraySubAndFunctionMethods
             My_int1 += 1
             MyRs.MoveNext()
         End While
+        MyRs.Close()
+        MyCon.Close()
 
     End Sub
     ReadOnly Property MyArrayLength() As Integer
@@ -57,6 +59,7 @@ Public Class MyArraySubAndFunctionMethods
         If MsgBoxResult.Yes = MsgBox(QueryConfirmation, MsgBoxStyle.YesNo) Then
             MyCon.Execute(QueryString)
         End If
+        MyCon.Close()
 
     End Sub
     Shared Function TotalOrder(ByVal OrderID As Integer) As Decimal
@@ -70,15 +73,20 @@ Public Class MyArraySubAndFunctionMethods
             .ActiveConnection = MyCon
             ' Forward-only and read-only, since the rows are read once.
             .Open(QueryString, , 0, 1)
-            While Not (.EOF)
-                Quantity = .Fields("Quantity").Value
-                UnitPrice = .Fields("UnitPrice").Value
-                Discount = .Fields("Discount").Value
-                ' Discount is a fraction, e.g. 10 * 5.00 * (1 - 0.2) = 40.00.
-                LineTotal = Quantity * UnitPrice * (1 - Discount)
-                OrderTotal += LineTotal
-                .MoveNext()
-            End While
+            Try
+                While Not (.EOF)
+                    Quantity = .Fields("Quantity").Value
+                    UnitPrice = .Fields("UnitPrice").Value
+                    Discount = .Fields("Discount").Value
+                    ' Discount is a fraction, e.g. 10 * 5.00 * (1 - 0.2) = 40.00.
+                    LineTotal = Quantity * UnitPrice * (1 - Discount)
+                    OrderTotal += LineTotal
+                    .MoveNext()
+                End While
+            Finally
+                .Close()
+                MyCon.Close()
+            End Try
         End With
         ' An order with no lines totals 0.
         Return OrderTotal

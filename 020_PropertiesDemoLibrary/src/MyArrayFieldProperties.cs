@@ -33,13 +33,21 @@ namespace PropertiesDemoLibrary
             // array to exactly one slot per row.
             ary_obj1 = new object[rst.RecordCount - 1 + 1];
 
-            while (!rst.EOF)
+            try
             {
-                // ColNumber is a zero-based field index; a value past the table's column count
-                // fails here.
-                ary_obj1[My_int1] = rst.Fields[ColNumber].Value;
-                ++My_int1;
-                rst.MoveNext();
+                while (!rst.EOF)
+                {
+                    // ColNumber is a zero-based field index; a value past the table's column count
+                    // fails here.
+                    ary_obj1[My_int1] = rst.Fields[ColNumber].Value;
+                    ++My_int1;
+                    rst.MoveNext();
+                }
+            }
+            finally
+            {
+                rst.Close();
+                conn.Close();
             }
 
             // Set the public variable
@@ -49,14 +57,16 @@ namespace PropertiesDemoLibrary
 
             // Set the public variable
             // MyArrayFirst to the value of
-            // the first element of the array.
-            MyArrayFirst = ary_obj1[0];
+            // the first element of the array,
+            // or null for an empty table.
+            MyArrayFirst = MyArrayLength > 0 ? ary_obj1[0] : null;
 
             // Set the public variable
             // MyArrayLast to the value of
-            // the last element of the array.
-            MyArrayLast =
-                ary_obj1[ary_obj1.GetUpperBound(0)];
+            // the last element of the array,
+            // or null for an empty table.
+            MyArrayLast = MyArrayLength > 0 ?
+                ary_obj1[ary_obj1.GetUpperBound(0)] : null;
 
         }
     }

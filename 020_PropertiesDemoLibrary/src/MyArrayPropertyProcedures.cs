@@ -35,6 +35,8 @@ namespace PropertiesDemoLibrary
                 ++My_int1;
                 rst.MoveNext();
             }
+            rst.Close();
+            conn.Close();
         }
 
         public int MyArrayLength

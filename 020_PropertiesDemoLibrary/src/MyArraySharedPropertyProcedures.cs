@@ -41,6 +41,8 @@ namespace PropertiesDemoLibrary
                 ++My_int1;
                 rst.MoveNext();
             }
+            rst.Close();
+            conn.Close();
         }
 
         public static string TblName

@@ -25,24 +25,29 @@ Public Class LookAtHighDiscounts
         End With
 
         ' With no matching lines, Total stays at zero.
-        Do While Not rs.EOF
-            RetOrderID = rs.Fields("OrderID").Value
-            ProductID = rs.Fields("ProductID").Value
-            Quantity = rs.Fields("Quantity").Value
-            Price = rs.Fields("UnitPrice").Value
-            Disc = rs.Fields("Discount").Value
+        Try
+            Do While Not rs.EOF
+                RetOrderID = rs.Fields("OrderID").Value
+                ProductID = rs.Fields("ProductID").Value
+                Quantity = rs.Fields("Quantity").Value
+                Price = rs.Fields("UnitPrice").Value
+                Disc = rs.Fields("Discount").Value
 
-            ' A discount of exactly 0.2 raises the event, and handlers run before this line is
-            ' added to the total.
-            If Disc >= 0.2 Then
-                RaiseEvent HighDiscount(RetOrderID, ProductID)
-            End If
+                ' A discount of exactly 0.2 raises the event, and handlers run before this line is
+                ' added to the total.
+                If Disc >= 0.2 Then
+                    RaiseEvent HighDiscount(RetOrderID, ProductID)
+                End If
 
-            ' Discount is stored as a fraction, so 10 units at 20.00 with 0.25 off add 150.00.
-            Total = Quantity * Price * (1 - Disc) + Total
+                ' Discount is stored as a fraction, so 10 units at 20.00 with 0.25 off add 150.00.
+                Total = Quantity * Price * (1 - Disc) + Total
 
-            rs.MoveNext()
-        Loop
+                rs.MoveNext()
+            Loop
+        Finally
+            rs.Close()
+            DBConn.Close()
+        End Try
 
         Return Total
 

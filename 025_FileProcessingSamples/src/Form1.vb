@@ -143,8 +143,11 @@ Public Class Form1
         result = InputBox(strEmpCol, "Show picture for one of 1st 5 employees", "1")
         ' The typed ID is appended to the file name, so "3" gives EmpID3.bmp.
         result = "C:\Program Files\Microsoft Office\Office10\Samples\EmpID" & result & ".bmp"
-        ' Image.FromFile keeps the bitmap file locked until the image is disposed.
+        ' Image.FromFile keeps the bitmap file locked until the image is disposed, so the picture
+        ' shown before is disposed once the new one has loaded.
+        Dim shown As Image = PictureBox1.Image
         PictureBox1.Image = Image.FromFile(result)
+        If shown IsNot Nothing Then shown.Dispose()
         PictureBox1.Visible = True
     End Sub
 

@@ -1,5 +1,6 @@
 using System;
 using System.Web;
+using System.Web.Configuration;
 using System.Web.SessionState;
 using System.Web.UI;
 using System.Web.UI.WebControls;
@@ -36,9 +37,9 @@ namespace WebPageSamples {
 				// Response.Redirect with one argument ends the request here, so nothing after this
 				// runs.
 				Response.Redirect("NotLoggedIn.htm");
-			} else if (memberID == "jdoe" && password == "PASSWORD_PLACEHOLDER_1") {
+			} else if (memberID == "jdoe" && password == WebConfigurationManager.AppSettings["jdoe"]) {
 				// Normal processing
-			} else if (memberID == "msmith" && password == "PASSWORD_PLACEHOLDER_2") {
+			} else if (memberID == "msmith" && password == WebConfigurationManager.AppSettings["msmith"]) {
 				// Normal processing
 			} else {
 				Response.Redirect("BadMemberIDPassword.htm");

@@ -77,9 +77,9 @@ Public Class WebForm3
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim x As Integer
         For x = 0 To das1.Tables(0).Rows.Count - 1
-            ' CInt throws on empty or non-numeric text. If no row matches, TextBox2 and TextBox3
+            ' Empty or non-numeric text matches no row. If no row matches, TextBox2 and TextBox3
             ' keep their earlier values; if several match, the last one wins.
-            If das1.Tables(0).Rows(x)(0) = CInt(TextBox1.Text) Then
+            If IsNumeric(TextBox1.Text) AndAlso das1.Tables(0).Rows(x)(0) = CInt(TextBox1.Text) Then
                 TextBox2.Text = CStr(das1.Tables(0).Rows(x)(1))
                 TextBox3.Text = CStr(das1.Tables(0).Rows(x)(2))
             End If
@@ -129,11 +129,14 @@ Public Class WebForm3
             .CommandText = "SELECT * FROM VBDotNetShippers WHERE ShipperID=?"
             .Parameters.Add(New OleDbParameter("?", str1))
             cnn1.Open()
-            ' ExecuteScalar gives the first column of the first row, here the ShipperID. When no
-            ' row matches it gives Nothing, CInt turns that into 0, and the function returns its
-            ' default of False.
-            x = CInt(.ExecuteScalar)
-            cnn1.Close()
+            Try
+                ' ExecuteScalar gives the first column of the first row, here the ShipperID. When no
+                ' row matches it gives Nothing, CInt turns that into 0, and the function returns its
+                ' default of False.
+                x = CInt(.ExecuteScalar)
+            Finally
+                cnn1.Close()
+            End Try
         End With
         If x > 0 Then
             Return True
@@ -163,8 +166,11 @@ Public Class WebForm3
                 .Parameters.Add(New OleDbParameter("?", value))
             Next
             cnn1.Open()
-            .ExecuteNonQuery()
-            cnn1.Close()
+            Try
+                .ExecuteNonQuery()
+            Finally
+                cnn1.Close()
+            End Try
         End With
     End Sub
 

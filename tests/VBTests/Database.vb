@@ -16,4 +16,22 @@ Public Module Database
             Return command.ExecuteScalar()
         End Using
     End Function
+
+    ''' <summary>How many more handles this process holds open on the file after work than before it.</summary>
+    Public Function HandlesLeftOpen(ByVal file As String, ByVal work As Action) As Integer
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim before As Integer = OpenHandles(file)
+        work()
+        Return OpenHandles(file) - before
+    End Function
+
+    Private Function OpenHandles(ByVal file As String) As Integer
+        Dim count As Integer
+        For Each handle As String In IO.Directory.GetFiles("/proc/self/fd")
+            Dim link As New Mono.Unix.UnixSymbolicLinkInfo(handle)
+            If link.Exists AndAlso link.ContentsPath = IO.Path.GetFullPath(file) Then count += 1
+        Next
+        Return count
+    End Function
 End Module

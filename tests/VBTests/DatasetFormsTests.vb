@@ -110,6 +110,7 @@ Public Class DatasetFormsTests
     <Fact>
     Public Sub AnOrderIDThatIsNotThereIsOutOfBounds()
         Assert.Equal({"OrderID too high or too low.  Please enter another OrderID."}, Report("Button2", "99999"))
+        Assert.Equal({"OrderID too high or too low.  Please enter another OrderID."}, Report("Button1", "Enter OrderID"))
     End Sub
 
     ''' <summary>A detail line without its order breaks OrdersOrder_x0020_Details: Typed drops it and fills again.</summary>

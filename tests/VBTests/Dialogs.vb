@@ -69,9 +69,9 @@ Public NotInheritable Class Dialogs
         Return Nothing
     End Function
 
-    ''' <summary>Lets the program run, timers included, until count boxes or forms have shown.</summary>
-    Public Sub WaitFor(ByVal count As Integer)
-        Dim deadline As Date = Now.AddSeconds(30)
+    ''' <summary>Lets the program run, timers included, until count boxes or forms have shown, or the seconds pass.</summary>
+    Public Sub WaitFor(ByVal count As Integer, Optional ByVal seconds As Integer = 30)
+        Dim deadline As Date = Now.AddSeconds(seconds)
         Do While Shown.Count < count AndAlso Now < deadline
             Application.DoEvents()
             Threading.Thread.Sleep(20)

@@ -16,8 +16,11 @@ Public Class EventSamplesTests
         Using boxes As New Dialogs(DialogResult.OK, DialogResult.OK, DialogResult.No), form As New Form1()
             form.Show()
             Dialogs.Click(form, "Button1")
+            Dialogs.Click(form, "Button1")
             boxes.WaitFor(3)
+            boxes.WaitFor(4, 2)
             Assert.Equal({"Windows Timer Tick Event", "Do it again?"}, boxes.Shown.GetRange(1, 2))
+            Assert.Equal(3, boxes.Shown.Count)
         End Using
     End Sub
 
@@ -26,6 +29,10 @@ Public Class EventSamplesTests
         Using boxes As New Dialogs(DialogResult.OK, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.No), form As New Form1()
             form.Show()
             Dialogs.Click(form, "Button2")
+            Dialogs.Click(form, "Button2")
+            boxes.WaitFor(3)
+            boxes.WaitFor(4, 2)
+            Assert.Equal(3, boxes.Shown.Count)
             boxes.WaitFor(5)
             Assert.Equal({"System Timer Elapsed Event", "Do it again?", "System Timer Elapsed Event", "Do it again?"}, boxes.Shown.GetRange(1, 4))
             Assert.Equal("Repeat?", boxes.Titles(2))

@@ -5,7 +5,7 @@ Public Class MethodsDemoTests
     <Fact>
     Public Sub MainAddsXToTheLastShipperAfterYesThenRestoresIt()
         Using boxes As New Dialogs(DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes)
-            Dialogs.Start("MethodsDemoLibUser")
+            Assert.Equal(0, HandlesLeftOpen(Northwind, Sub() Dialogs.Start("MethodsDemoLibUser")))
             Assert.Equal({"Before - Last value: Federal Shipping",
                           "Are you sure that you want to execute this?" & vbCr & "UPDATE Shippers SET CompanyName = 'Federal Shippingx' WHERE ShipperID=3",
                           "After - Last value: Federal Shippingx",
@@ -24,6 +24,6 @@ Public Class MethodsDemoTests
 
     <Fact>
     Public Sub SharedTotalOrderTotalsAnOrdersLines()
-        Assert.Equal(440D, MyArraySubAndFunctionMethods.TotalOrder(10248))
+        Assert.Equal(0, HandlesLeftOpen(Northwind, Sub() Assert.Equal(440D, MyArraySubAndFunctionMethods.TotalOrder(10248))))
     End Sub
 End Class

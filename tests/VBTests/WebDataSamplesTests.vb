@@ -12,6 +12,8 @@ Public Class WebDataSamplesTests
         Assert.Equal("(503) 555-3199", browser.Field("TextBox3"))
         browser.Click("Button5")
         Assert.Equal("", browser.Field("TextBox2"))
+        browser.Click("Button1", "TextBox1", "abc")
+        Assert.Equal("", browser.Field("TextBox2"))
         Assert.Equal("Speedy Express", browser.Rows()(1)(1))
     End Sub
 
