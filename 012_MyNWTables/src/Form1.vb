@@ -91,6 +91,7 @@ Public Class Form1
             numRows = cmd1.ExecuteScalar
         Catch ex As Exception
             MsgBox(ex.Message, , "Error message from ExecuteScalar method")
+            cnn1.Close()
             Exit Sub
         End Try
 

@@ -68,6 +68,7 @@ Public Class Form1
         ' ShowDialog blocks until the sample form closes, so the menu stays hidden for that
         ' whole time.
         frm1.ShowDialog()
+        frm1.Dispose()
         Me.Visible = True
         ' Marked visited only after the sample form has closed.
         mylinklabel.LinkVisited = True

@@ -61,9 +61,13 @@ Public Class OrderIDService
       .Parameters.AddWithValue("?", str1)
     End With
     ' Execute the command.
+    Dim tmp As Object
     cnn1.Open()
-    Dim tmp As Object = cmd1.ExecuteScalar
-    cnn1.Close()
+    Try
+      tmp = cmd1.ExecuteScalar
+    Finally
+      cnn1.Close()
+    End Try
     Return CDec(tmp)
   End Function
 

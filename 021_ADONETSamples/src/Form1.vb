@@ -71,6 +71,7 @@ Public Class Form1
     Public Sub PassandRecoverControl(ByVal frm1 As Form, ByVal mylinklabel As LinkLabel)
         Me.Hide()
         frm1.ShowDialog()
+        frm1.Dispose()
         Me.Visible = True
         mylinklabel.LinkVisited = True
     End Sub

@@ -26,19 +26,24 @@ Public Class MyAnalyzer
         Rs.ActiveConnection = Cn
         Rs.Open(strSQL, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-        Do While Not Rs.EOF
-            intOrderID = CInt(Rs.Fields("OrderID").Value)
-            intProdID = CInt(Rs.Fields("ProductID").Value)
-            intQty = CInt(Rs.Fields("Quantity").Value)
-            decPrice = CDec(Rs.Fields("UnitPrice").Value)
-            decDiscount = CDec(Rs.Fields("Discount").Value)
-            ' Discount is a fraction, so Quantity 10, UnitPrice 14.00 and Discount 0.2 add 140 *
-            ' 0.8 = 112.
-            decTotal = decTotal + (intQty * decPrice) * (1 - decDiscount)
-            ' A Byte holds at most 255, which bounds the line count.
-            byteCounter += CByte(1)
-            Rs.MoveNext()
-        Loop
+        Try
+            Do While Not Rs.EOF
+                intOrderID = CInt(Rs.Fields("OrderID").Value)
+                intProdID = CInt(Rs.Fields("ProductID").Value)
+                intQty = CInt(Rs.Fields("Quantity").Value)
+                decPrice = CDec(Rs.Fields("UnitPrice").Value)
+                decDiscount = CDec(Rs.Fields("Discount").Value)
+                ' Discount is a fraction, so Quantity 10, UnitPrice 14.00 and Discount 0.2 add 140 *
+                ' 0.8 = 112.
+                decTotal = decTotal + (intQty * decPrice) * (1 - decDiscount)
+                ' A Byte holds at most 255, which bounds the line count.
+                byteCounter += CByte(1)
+                Rs.MoveNext()
+            Loop
+        Finally
+            Rs.Close()
+            Cn.Close()
+        End Try
 
         ' Stored only after the loop finishes, so an order with no lines gives 0 and a total of 0.
         Me.m_count = byteCounter

@@ -10,29 +10,33 @@ Partial Public Class DataTypesForm
         Dim dc As System.Data.DataColumn
 
         adocn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "", -1)
-        cat.ActiveConnection = adocn
+        Try
+            cat.ActiveConnection = adocn
 
-        tb = cat.Tables("DataTypes") 'Select DataTable
+            tb = cat.Tables("DataTypes") 'Select DataTable
 
-        'loop thru columns to display column information
-        For Each col In tb.Columns
+            'loop thru columns to display column information
+            For Each col In tb.Columns
 
-            ' CStr on the type enum gives its number, for example "202", which is the form
-            ' ADODataType matches on.
-            colValue = col.Name & "; " & ADODataType(CStr(col.Type))
-            Debug.WriteLine(colValue)
+                ' CStr on the type enum gives its number, for example "202", which is the form
+                ' ADODataType matches on.
+                colValue = col.Name & "; " & ADODataType(CStr(col.Type))
+                Debug.WriteLine(colValue)
 
-        Next
+            Next
 
-        'try filling a dataset and loop thru again
-        OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+            'try filling a dataset and loop thru again
+            OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
 
-        For Each dc In DsDataTypes1.Tables("DataTypes").Columns
+            For Each dc In DsDataTypes1.Tables("DataTypes").Columns
 
-            colValue = dc.ColumnName & ", " & dc.DataType.ToString
-            Debug.WriteLine(colValue)
+                colValue = dc.ColumnName & ", " & dc.DataType.ToString
+                Debug.WriteLine(colValue)
 
-        Next
+            Next
+        Finally
+            adocn.Close()
+        End Try
 
     End Sub
 
@@ -121,34 +125,38 @@ Partial Public Class DataTypesForm
         Dim currentColInfo As Integer
 
         adocn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "", -1)
-        cat.ActiveConnection = adocn
+        Try
+            cat.ActiveConnection = adocn
 
-        tb = cat.Tables("DataTypes") 'Select DataTable
+            tb = cat.Tables("DataTypes") 'Select DataTable
 
-        'loop thru columns to fill array
-        For Each col In tb.Columns
+            'loop thru columns to fill array
+            For Each col In tb.Columns
 
-            ' currentColInfo is never assigned, so it stays 0 and the name and ADO type always go
-            ' to columns 0 and 1.
-            aryCols(currentColNum, currentColInfo) = col.Name
-            aryCols(currentColNum, currentColInfo + 1) = ADODataType(CStr(col.Type))
+                ' currentColInfo is never assigned, so it stays 0 and the name and ADO type always go
+                ' to columns 0 and 1.
+                aryCols(currentColNum, currentColInfo) = col.Name
+                aryCols(currentColNum, currentColInfo + 1) = ADODataType(CStr(col.Type))
 
-            currentColNum += 1
+                currentColNum += 1
 
-        Next
+            Next
 
-        'Fill dataset for VS data types
-        OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+            'Fill dataset for VS data types
+            OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
 
-        ' Rows are paired by position only, so the data set's column order must match the
-        ' catalog's or types land against the wrong names.
-        currentColNum = 0
-        For Each dc In DsDataTypes1.Tables("DataTypes").Columns
+            ' Rows are paired by position only, so the data set's column order must match the
+            ' catalog's or types land against the wrong names.
+            currentColNum = 0
+            For Each dc In DsDataTypes1.Tables("DataTypes").Columns
 
-            aryCols(currentColNum, 2) = dc.DataType.ToString
-            currentColNum += 1
+                aryCols(currentColNum, 2) = dc.DataType.ToString
+                currentColNum += 1
 
-        Next
+            Next
+        Finally
+            adocn.Close()
+        End Try
 
         DisplayTwoDArray(aryCols)
 

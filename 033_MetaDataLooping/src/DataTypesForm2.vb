@@ -16,18 +16,22 @@ Partial Public Class DataTypesForm2
         ' create ADO catalog object (part of ADOX)
         objADOX = New ADOX.Catalog()
         ' The catalog must have a connection before Tables is read.
-        objADOX.ActiveConnection = adocatalog
-        '
-        Dim aryColumn As String
-        For Each adoColumn In objADOX.Tables.Item("DataTypes").Columns
-            aryColumn = adoColumn.Name & "; " & ADODataType(CStr(adoColumn.Type))
-            Debug.WriteLine(aryColumn)
-        Next
-        OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
-        For Each column In DsDataTypes1.Tables("DataTypes").Columns
-            aryColumn = column.ColumnName & ", " & column.DataType.ToString()
-            Debug.WriteLine(aryColumn)
-        Next
+        Try
+            objADOX.ActiveConnection = adocatalog
+            '
+            Dim aryColumn As String
+            For Each adoColumn In objADOX.Tables.Item("DataTypes").Columns
+                aryColumn = adoColumn.Name & "; " & ADODataType(CStr(adoColumn.Type))
+                Debug.WriteLine(aryColumn)
+            Next
+            OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+            For Each column In DsDataTypes1.Tables("DataTypes").Columns
+                aryColumn = column.ColumnName & ", " & column.DataType.ToString()
+                Debug.WriteLine(aryColumn)
+            Next
+        Finally
+            adocatalog.Close()
+        End Try
     End Sub
 
     Public Function ADODataType(ByVal intType As String) As String
@@ -101,6 +105,7 @@ Partial Public Class DataTypesForm2
             ary(intCount, 2) = column.DataType.ToString()
             intCount += 1
         Next
+        adocatalog.Close()
         DisplayTwoDArray(ary)
     End Sub
     ''' <summary>

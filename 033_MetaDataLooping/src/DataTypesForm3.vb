@@ -45,6 +45,7 @@ Public Class DataTypesForm3
                 ADODataType(col.Type)
             Debug.WriteLine(str)
         Next
+        cn.Close()
 
         'This is a test. Create a dataset using a 
         'dataset designed in Design Mode called DsDataTypes1
@@ -145,6 +146,7 @@ Public Class DataTypesForm3
             array2D(iCtr, jCtr + 1) = ADODataType(col.Type)
             iCtr += 1
         Next
+        cn.Close()
 
         'This is a test. Create a dataset using a 
         'dataset designed in Design Mode called DsDataTypes1

@@ -19,26 +19,30 @@ Public Class DataTypesForm4
         cnConnection.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\bravelio\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "")
         ' The catalog reads tables only through this open connection, so it must be set before
         ' Tables is used.
-        ctCatalog.ActiveConnection = cnConnection
+        Try
+            ctCatalog.ActiveConnection = cnConnection
 
-        ' This throws if the file has no table of that name.
-        Dim oTbl As ADOX.Table = ctCatalog.Tables("DataTypes")
+            ' This throws if the file has no table of that name.
+            Dim oTbl As ADOX.Table = ctCatalog.Tables("DataTypes")
 
-        Dim oClmn As ADOX.Column
-        For Each oClmn In oTbl.Columns
-            ' CStr turns the enum into its number, so adInteger becomes "3", and ADODataType
-            ' compares that string numerically against each constant.
-            Dim msg As [String] = oClmn.Name & "; " & ADODataType(CStr(oClmn.Type))
-            System.Diagnostics.Debug.WriteLine(msg)
-        Next
+            Dim oClmn As ADOX.Column
+            For Each oClmn In oTbl.Columns
+                ' CStr turns the enum into its number, so adInteger becomes "3", and ADODataType
+                ' compares that string numerically against each constant.
+                Dim msg As [String] = oClmn.Name & "; " & ADODataType(CStr(oClmn.Type))
+                System.Diagnostics.Debug.WriteLine(msg)
+            Next
 
-        OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+            OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
 
-        Dim dc As DataColumn
-        For Each dc In DsDataTypes1.Tables("DataTypes").Columns
-            Dim msg As [String] = dc.ColumnName & ", " & dc.DataType.ToString
-            System.Diagnostics.Debug.WriteLine(msg)
-        Next dc
+            Dim dc As DataColumn
+            For Each dc In DsDataTypes1.Tables("DataTypes").Columns
+                Dim msg As [String] = dc.ColumnName & ", " & dc.DataType.ToString
+                System.Diagnostics.Debug.WriteLine(msg)
+            Next dc
+        Finally
+            cnConnection.Close()
+        End Try
 
     End Sub
 
@@ -90,31 +94,35 @@ Public Class DataTypesForm4
         Dim cnConnection As New ADODB.Connection()
         Dim ctCatalog As New ADOX.Catalog()
         cnConnection.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\bravelio\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "")
-        ctCatalog.ActiveConnection = cnConnection
+        Try
+            ctCatalog.ActiveConnection = cnConnection
 
-        Dim oTbl As ADOX.Table = ctCatalog.Tables("DataTypes")
+            Dim oTbl As ADOX.Table = ctCatalog.Tables("DataTypes")
 
-        Dim oClmn As ADOX.Column
-        'I have to use an enumerator to access each of the columns in the table.
+            Dim oClmn As ADOX.Column
+            'I have to use an enumerator to access each of the columns in the table.
 
-        Dim i As Integer
-        For Each oClmn In oTbl.Columns
-            aryDataTypes(i, 0) = oClmn.Name
-            aryDataTypes(i, 1) = ADODataType(CStr(oClmn.type))
-            i = i + 1
-        Next
-        OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+            Dim i As Integer
+            For Each oClmn In oTbl.Columns
+                aryDataTypes(i, 0) = oClmn.Name
+                aryDataTypes(i, 1) = ADODataType(CStr(oClmn.type))
+                i = i + 1
+            Next
+            OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
 
-        Dim dc As DataColumn
+            Dim dc As DataColumn
 
-        ' Restarting at 0 pairs the i-th DataSet column with the i-th ADOX column, so a row is
-        ' right only when both collections list the columns in the same order.
-        i = 0
-        For Each dc In DsDataTypes1.Tables("DataTypes").Columns
-            aryDataTypes(i, 2) = dc.DataType.ToString
+            ' Restarting at 0 pairs the i-th DataSet column with the i-th ADOX column, so a row is
+            ' right only when both collections list the columns in the same order.
+            i = 0
+            For Each dc In DsDataTypes1.Tables("DataTypes").Columns
+                aryDataTypes(i, 2) = dc.DataType.ToString
 
-            i = i + 1
-        Next dc
+                i = i + 1
+            Next dc
+        Finally
+            cnConnection.Close()
+        End Try
 
         DisplayTwoDArray(aryDataTypes)
 

@@ -82,6 +82,7 @@ Partial Public Class Form1
 			strOutput = col1.Name & "; " & ADODataType(col1.Type)
 			Debug.WriteLine(strOutput)
 		Next
+		CN1.Close()
 
 		'Filling the dataset uses the data type code for the DataTable columns
 		OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
@@ -144,28 +145,32 @@ Partial Public Class Form1
 		CN1.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data " & _
 			 "Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "", -1)
 
-		cat1.ActiveConnection = CN1
+		Try
+			cat1.ActiveConnection = CN1
 
-		'Create a two-dimensional array to hold the ADO and native ADO.NET data types
-		Dim col1 As ADOX.Column
-		Dim i As Integer
-		For Each col1 In cat1.Tables("DataTypes").Columns
-			InfoArray(i, 0) = col1.Name
-			InfoArray(i, 1) = ADODataType(col1.Type)
-			i += 1
-		Next
+			'Create a two-dimensional array to hold the ADO and native ADO.NET data types
+			Dim col1 As ADOX.Column
+			Dim i As Integer
+			For Each col1 In cat1.Tables("DataTypes").Columns
+				InfoArray(i, 0) = col1.Name
+				InfoArray(i, 1) = ADODataType(col1.Type)
+				i += 1
+			Next
 
-		'Complete the array by filling the third column of the array
-		'with the ADO.NET native data type values
-		OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
-		' Rows pair ADOX columns with dataset columns by position only, so both loops must
-		' list the columns in the same order.
-		i = 0
-		Dim col2 As DataColumn
-		For Each col2 In DsDataTypes1.Tables("DataTypes").Columns
-			InfoArray(i, 2) = col2.DataType.ToString
-			i += 1
-		Next col2
+			'Complete the array by filling the third column of the array
+			'with the ADO.NET native data type values
+			OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
+			' Rows pair ADOX columns with dataset columns by position only, so both loops must
+			' list the columns in the same order.
+			i = 0
+			Dim col2 As DataColumn
+			For Each col2 In DsDataTypes1.Tables("DataTypes").Columns
+				InfoArray(i, 2) = col2.DataType.ToString
+				i += 1
+			Next col2
+		Finally
+			CN1.Close()
+		End Try
 
 		DisplayTwoDArray(InfoArray)
 
