@@ -78,25 +78,23 @@ Public Class Form2
 
 
     Sub AddParentChildRelation(ByVal mydas As DataSet, ByVal ParentTableName As String, ByVal ParentMatchColumnName As String, ByVal ChildTableName As String, ByVal ChildMatchColumnName As String)
-        Dim myDar1 As DataColumn = mydas.Tables(ParentTableName).Columns(ParentMatchColumnName)
+        Dim myParentDac As DataColumn = mydas.Tables(ParentTableName).Columns(ParentMatchColumnName)
         Dim myDac As DataColumn = mydas.Tables(ChildTableName).Columns(ChildMatchColumnName)
         Dim myRelationName As String = ParentTableName & ChildTableName
-        Dim myDar As DataRelation = New DataRelation(myRelationName, myDar1, myDac)
+        Dim myDar As DataRelation = New DataRelation(myRelationName, myParentDac, myDac)
         mydas.Relations.Add(myDar)
     End Sub
 
     Sub ExtendedPriceReport(ByVal mydas As DataSet, ByVal drlname As String)
         Dim drc() As DataRow
         Dim extendedprice As Decimal
-        Dim RntRelation As DataRelation = mydas.Relations(drlname)
+        Dim drl1 As DataRelation = mydas.Relations(drlname)
         Dim drcurrent As DataRow
-        Dim c As Integer
         Dim n As Integer
-        Dim CustomerID As Integer
+        Dim OrderID As Integer
         Dim buf As String
-        Dim tblO As DataTable = RntRelation.ParentTable
-        Dim tblOD As DataTable = RntRelation.ChildTable
-        Dim S As Integer = FirstRowIndex(tblO) : If S = -1 Then MsgBox("OrderID too high or too low.  Please enter another OrderID.", 48, "Out-of-bounds message") : Exit Sub
+        Dim tblO As DataTable = drl1.ParentTable
+        Dim S As Integer = FirstRowIndex(tblO) : If S = -1 Then MsgBox("OrderID too high or too low.  Please enter another OrderID.", MsgBoxStyle.Exclamation, "Out-of-bounds message") : Exit Sub
         ' from s = first index to s = firstindex + 9
         For S = S To S + 9
             Try
@@ -105,14 +103,14 @@ Public Class Form2
                 Exit For
             End Try
             ' drcurrent is a parentrow for a given orderid
-            ' getchildrows uses drc to get the actual rows for the relation drelation in prow as an array
+            ' getchildrows gets the actual rows for the relation in drcurrent as an array, drc
             drc = drcurrent.GetChildRows(mydas.Relations(0))
             For n = 0 To drc.GetUpperBound(0) '(0) element is the row, (1) element is a column
                 ' hard coded column numbers 2, 3 and 4 are price, quantity and discount-level
                 extendedprice = extendedprice + drc(n)(2) * drc(n)(3) * (1 - drc(n)(4))
             Next
-            CustomerID = drcurrent(0)
-            buf = buf & "Extended Price = " & Format(extendedprice.ToString, "Currency") & " for Order ID " & CustomerID.ToString & "." & vbCr
+            OrderID = drcurrent(0)
+            buf = buf & "Extended Price = " & Format(extendedprice.ToString, "Currency") & " for Order ID " & OrderID.ToString & "." & vbCr
             ' Reset so each total covers only one order.
             extendedprice = 0
         Next
