@@ -46,9 +46,9 @@ Public Class DaysTilEOM
 #End Region
 
     <WebMethod(MessageName:="DaysTilEOM")> Public Function CalculateDaysUntilMonthEnd(ByVal indate As String, ByVal userid As String) As Integer
-        Dim ourMonth As Date
+        Dim startOfNextMonth As Date
         Dim nextMonth As Date
-        Dim thisyear As Date
+        Dim ourDate As Date
         Dim endOfOurMonth As Date
 
         ' A non-numeric code makes CInt throw rather than return -1.
@@ -58,14 +58,14 @@ Public Class DaysTilEOM
 
         ' DateValue parses with the current culture and keeps no time part, so the difference is
         ' whole days.
-        thisyear = DateValue(indate)
-        nextMonth = DateAdd(DateInterval.Month, 1, thisyear)
+        ourDate = DateValue(indate)
+        nextMonth = DateAdd(DateInterval.Month, 1, ourDate)
         ' Day 1 of the month after indate, so the step back lands on the last day even in
         ' February.
-        ourMonth = DateSerial(Year(nextMonth), Month(nextMonth), 1)
-        endOfOurMonth = DateAdd(DateInterval.Day, -1, ourMonth)
+        startOfNextMonth = DateSerial(Year(nextMonth), Month(nextMonth), 1)
+        endOfOurMonth = DateAdd(DateInterval.Day, -1, startOfNextMonth)
 
         ' 2024-01-31 gives 0 and 2023-02-10 gives 18.
-        Return CInt(DateDiff(DateInterval.Day, thisyear, endOfOurMonth))
+        Return CInt(DateDiff(DateInterval.Day, ourDate, endOfOurMonth))
     End Function
 End Class

@@ -16,9 +16,9 @@ Public Class DaysTilEomService
 #End Region
 
     <WebMethod()> Public Function DaysTillEOM(ByVal indate As String, ByVal userid As String) As Integer
-        Dim ourMonth As Date
+        Dim startOfNextMonth As Date
         Dim nextMonth As Date
-        Dim thisyear As Date
+        Dim ourDate As Date
         Dim endOfOurMonth As Date
 
         ' Only four-character codes worth 101 to 499 pass, so "0101" is accepted. And evaluates
@@ -26,14 +26,14 @@ Public Class DaysTilEomService
         If Not (Len(userid) = 4 And CInt(userid) > 100 And CInt(userid) < 500) Then
             Return (-1)
         End If
-        thisyear = DateValue(indate)
+        ourDate = DateValue(indate)
         ' Adding a month clamps a day-31 date into the next month, so its first day minus one is
         ' our month's end.
-        nextMonth = DateAdd(DateInterval.Month, 1, thisyear)
-        ourMonth = DateSerial(Year(nextMonth), Month(nextMonth), 1)
-        endOfOurMonth = DateAdd(DateInterval.Day, -1, ourMonth)
+        nextMonth = DateAdd(DateInterval.Month, 1, ourDate)
+        startOfNextMonth = DateSerial(Year(nextMonth), Month(nextMonth), 1)
+        endOfOurMonth = DateAdd(DateInterval.Day, -1, startOfNextMonth)
         
         ' 2023-02-10 gives 18. A month's last day gives 0.
-        Return CInt(DateDiff(DateInterval.Day, thisyear, endOfOurMonth))
+        Return CInt(DateDiff(DateInterval.Day, ourDate, endOfOurMonth))
     End Function
 End Class
