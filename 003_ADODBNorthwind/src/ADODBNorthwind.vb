@@ -16,7 +16,6 @@ Public Class MyADODBNorthwind
         Dim UnitPrice As Decimal
         Dim Discount As Decimal
         Dim sngTotal As Decimal
-        Dim lngRecords As Integer
         Dim intQuantity As Integer
 
         cnn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\Program Files\Microsoft Office\Office10\Samples\Northwind.mdb;", "Admin", "", -1)
@@ -36,7 +35,6 @@ Public Class MyADODBNorthwind
                 UnitPrice = rst.Fields.Item("UnitPrice").Value
                 Discount = rst.Fields.Item("Discount").Value
                 sngTotal = sngTotal + (intQuantity * UnitPrice * (1 - Discount))
-                lngRecords = lngRecords + 1
                 rst.MoveNext()
             End While
         Finally
