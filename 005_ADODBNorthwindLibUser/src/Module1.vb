@@ -4,9 +4,6 @@ Module Module1
 
     Sub main()
 
-        Dim OrderID As Integer = 10248
-        Dim PercentGrowth As Double = 1.1
-
         'Demonstrate overloaded constructor, should return the default and specified tables.
         OverloadedConstructor("Categories")
 
