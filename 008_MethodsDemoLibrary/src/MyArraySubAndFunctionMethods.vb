@@ -72,7 +72,7 @@ Public Class MyArraySubAndFunctionMethods
         With MyRS
             .ActiveConnection = MyCon
             ' Forward-only and read-only, since the rows are read once.
-            .Open(QueryString, , 0, 1)
+            .Open(QueryString, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Try
                 While Not (.EOF)
                     Quantity = .Fields("Quantity").Value
