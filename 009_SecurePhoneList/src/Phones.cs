@@ -13,12 +13,7 @@ namespace SecurePhoneList
             get { return _DataGrid1; }
 
             set {
-                if ((_DataGrid1 != null)) {
-                }
                 _DataGrid1 = value;
-                if ((_DataGrid1 != null)) {
-                }
-
             }
 
         }
