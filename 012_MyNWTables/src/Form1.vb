@@ -1,8 +1,8 @@
 Imports System.Data.OleDb
 
 ''' <summary>
-''' The three buttons share one connection, adapter and dataset, and each button builds its
-''' connection from the current text boxes.
+''' The three buttons share one connection. Show scalar and Add x build it from the current text
+''' boxes; Remove x reuses the connection, adapter and dataset of the last Add x.
 ''' </summary>
 Public Class Form1
     Inherits System.Windows.Forms.Form
