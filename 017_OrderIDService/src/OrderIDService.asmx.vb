@@ -84,13 +84,13 @@ Public Class OrderIDService
   <WebMethod()> Public Function TotalPrice(ByVal str1 As String) As Decimal
     ' Calls the ComputeDas1 function in the Web service.
     Dim das1 As DataSet = ComputeDas1(str1)
-    Dim WholeDay As DataRow
+    Dim drw1 As DataRow
     Dim [Aggregate] As Decimal = 0
     ' Index 2 is ExtendedPrice, the third column in the ComputeDas1 SELECT, so reordering that
     ' list changes what is summed. An order with no detail rows totals 0.
-    For Each WholeDay In das1.Tables(0).Rows
-      [Aggregate] += WholeDay.Item(2)
-    Next WholeDay
+    For Each drw1 In das1.Tables(0).Rows
+      [Aggregate] += drw1.Item(2)
+    Next drw1
     Return [Aggregate]
   End Function
 
@@ -99,7 +99,7 @@ Public Class OrderIDService
   Public Function ComputeDas1(ByVal str1 As String) _
                        As DataSet
     ' Define the SELECT statement.
-    Dim str1a As Object = "SELECT " & _
+    Dim str1a As String = "SELECT " & _
         "[Order Details].Quantity, " & _
         "ProductName, " & _
         "[Order Details].UnitPrice*[Order Details].Quantity" & _
