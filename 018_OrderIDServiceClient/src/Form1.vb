@@ -25,15 +25,15 @@ Public Class Form1
         Label2.AutoSize = True
         Dim edge As Integer
         Dim width As Integer
-        Dim height As Integer
+        Dim top As Integer
 
         ' The list starts at x 10 and ends at the text box's right edge. A box at Left 170 with
         ' Width 100 gives a width of 260.
         edge = TextBox1.Left + TextBox1.Width
         width = edge - 10
-        height = TextBox1.Top + 100
+        top = TextBox1.Top + 100
         ListBox1.Size = New System.Drawing.Size(width, 100)
-        ListBox1.Location = New System.Drawing.Point(10, height)
+        ListBox1.Location = New System.Drawing.Point(10, top)
         ListBox1.HorizontalScrollbar = True
         ' Stays hidden until Line items fills it.
         ListBox1.Visible = False
