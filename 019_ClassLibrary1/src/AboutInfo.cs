@@ -11,8 +11,7 @@ namespace ClassLibrary1
         public string About()
         {
             // StrDup gives "\r\r", ending the heading and adding a blank line.
-            string d = "About ClassLibrary1" + Strings.StrDup(2, "\r") + "This is my story.\rThis is my song.";
-            return d;
+            return "About ClassLibrary1" + Strings.StrDup(2, "\r") + "This is my story.\rThis is my song.";
         }
     }
 }
