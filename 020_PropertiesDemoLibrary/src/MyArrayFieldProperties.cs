@@ -31,7 +31,7 @@ namespace PropertiesDemoLibrary
 
             // A keyset cursor is used so RecordCount gives the real row count up front, sizing the
             // array to exactly one slot per row.
-            ary_obj1 = new object[rst.RecordCount - 1 + 1];
+            ary_obj1 = new object[rst.RecordCount];
 
             try
             {

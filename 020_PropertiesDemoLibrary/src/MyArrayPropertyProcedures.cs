@@ -27,7 +27,7 @@ namespace PropertiesDemoLibrary
                 LockTypeEnum.adLockOptimistic, -1);
             // The array is sized from the keyset cursor's row count, so the loop below fills every
             // slot exactly once.
-            ary_obj1 = new object[rst.RecordCount - 1 + 1];
+            ary_obj1 = new object[rst.RecordCount];
 
             while (!rst.EOF)
             {

@@ -31,7 +31,7 @@ namespace PropertiesDemoLibrary
             // If TblName was never set, m_TblName is null when the recordset opens.
             rst.Open(m_TblName, Type.Missing, CursorTypeEnum.adOpenKeyset,
                 LockTypeEnum.adLockOptimistic, -1);
-            ary_obj1 = new object[rst.RecordCount - 1 + 1];
+            ary_obj1 = new object[rst.RecordCount];
 
             while (!rst.EOF)
             {
