@@ -81,31 +81,31 @@ Public Class Form2
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Dim koShun As New System.Data.OleDb.OleDbConnection
+        Dim cn As New System.Data.OleDb.OleDbConnection
 
         Try
-            koShun.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\Program Files\Microsoft Office\Office\Samples\Northwind.mdb"
-            koShun.Open()
+            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\Program Files\Microsoft Office\Office\Samples\Northwind.mdb"
+            cn.Open()
         Catch objErr As System.Data.OleDb.OleDbException
             Try
                 ' The failed Open left the connection closed, so the connection string can still
                 ' be changed here.
-                koShun.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\Program Files\Microsoft Office\Office10\Samples\Northwind.mdb"
-                koShun.Open()
+                cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\Program Files\Microsoft Office\Office10\Samples\Northwind.mdb"
+                cn.Open()
             Catch objErrNest As System.Data.OleDb.OleDbException
                 MsgBox("Wasn't able to connect.  Make sure the database file is available and you have a connection string pointing at it.", MsgBoxStyle.OkOnly, "From nested Catch")
-                Dim myMessage As String = "State = " & koShun.State.ToString
+                Dim myMessage As String = "State = " & cn.State.ToString
                 MsgBox(myMessage, MsgBoxStyle.OkOnly, "After Close")
             End Try
         Finally
             ' This runs in every case, showing Open if either path worked and Closed if both
             ' failed.
-            Dim myMessage As String = "State = " & koShun.State.ToString
+            Dim myMessage As String = "State = " & cn.State.ToString
             MsgBox(myMessage, MsgBoxStyle.OkOnly, "From Finally")
         End Try
         ' Only an open connection is closed. After two failed opens the state is Closed.
-        If koShun.State = ConnectionState.Open Then
-            koShun.Close()
+        If cn.State = ConnectionState.Open Then
+            cn.Close()
         Else
             MsgBox("Not able to close at this time.")
         End If
