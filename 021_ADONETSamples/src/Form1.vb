@@ -28,7 +28,7 @@ Public Class Form1
                 End With
                 ' This replaces each designer text with its caption, so a link matches here only
                 ' on the first pass.
-                Select Case CType(ctl, LinkLabel).Text
+                Select Case ctl.Text
                     Case "LinkLabel1"
                         Me.LinkLabel1.Text = "Database Connections"
                     Case "LinkLabel2"
