@@ -12,9 +12,7 @@ Public Class MyAnalyzer
         Dim decDiscount As Decimal
         Dim decTotal As Decimal
         Dim decPrice As Decimal
-        Dim intProdID As Integer
         Dim intQty As Integer
-        Dim intOrderID As Integer
         Dim byteCounter As Byte
 
         Cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\Program Files\Microsoft Office\Office10\Samples\Northwind.mdb;", "Admin", "")
@@ -28,8 +26,6 @@ Public Class MyAnalyzer
 
         Try
             Do While Not Rs.EOF
-                intOrderID = CInt(Rs.Fields("OrderID").Value)
-                intProdID = CInt(Rs.Fields("ProductID").Value)
                 intQty = CInt(Rs.Fields("Quantity").Value)
                 decPrice = CDec(Rs.Fields("UnitPrice").Value)
                 decDiscount = CDec(Rs.Fields("Discount").Value)
