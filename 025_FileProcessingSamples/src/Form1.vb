@@ -103,7 +103,6 @@ Public Class Form1
         Dim cnn As ADODB.Connection
         Dim rst As ADODB.Recordset
         Dim strEmpCol, strCnnString, strSql, strID, strLast, strFirst, strPhoto As String
-        Dim lngCount As Integer
         cnn = New ADODB.Connection
         rst = New ADODB.Recordset
         strCnnString = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
@@ -116,7 +115,6 @@ Public Class Form1
             .Open(strSql, , CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockPessimistic)
         End With
         strEmpCol = ""
-        lngCount = 1
 
         Do While rst.EOF = False
             ' The loop ends at the first row whose EmployeeID is over 5. Rows after it are never
@@ -155,7 +153,6 @@ Public Class Form1
         Dim cnn As ADODB.Connection
         Dim rst As ADODB.Recordset
         Dim strEmpCol, strCnnString, strSql, strID, strLast, strFirst, strPhoto, strPath As String
-        Dim lngCount As Integer
         Dim fs As StreamWriter
         cnn = New ADODB.Connection
         rst = New ADODB.Recordset
@@ -168,7 +165,6 @@ Public Class Form1
             .Open(strSql, , CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockPessimistic)
         End With
         strEmpCol = ""
-        lngCount = 1
         Do While rst.EOF = False
             strID = rst.Fields("EmployeeID").Value
             strFirst = rst.Fields("FirstName").Value
