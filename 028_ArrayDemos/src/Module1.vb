@@ -27,50 +27,50 @@ Module Module1
 
     Public Sub TwoDArrayDemo()
 
-        Dim ary_int(,) As Single       'a two-dimensional array with 3 rows and 2 columns.
+        Dim ary_sng(,) As Single       'a two-dimensional array with 3 rows and 2 columns.
         Dim i As Integer              'used like an array index (first dimension)
 
-        ary_int = New Single(2, 1) {}
-        ary_int(0, 0) = 1.1
-        ary_int(0, 1) = 2.2
-        ary_int(1, 0) = 3.3
-        ary_int(1, 1) = 4.4
-        ary_int(2, 0) = 5.5
-        ary_int(2, 1) = 6.6
+        ary_sng = New Single(2, 1) {}
+        ary_sng(0, 0) = 1.1
+        ary_sng(0, 1) = 2.2
+        ary_sng(1, 0) = 3.3
+        ary_sng(1, 1) = 4.4
+        ary_sng(2, 0) = 5.5
+        ary_sng(2, 1) = 6.6
 
-        DisplayTwoDArray(ary_int)
-        MsgBox(ary_int.GetLength(0).ToString & ", " & ary_int.GetLength(1).ToString)
+        DisplayTwoDArray(ary_sng)
+        MsgBox(ary_sng.GetLength(0).ToString & ", " & ary_sng.GetLength(1).ToString)
 
         ' Preserve may only resize the last dimension; existing values stay and the new third
         ' column starts at 0.
-        ReDim Preserve ary_int(2, 2)
+        ReDim Preserve ary_sng(2, 2)
 
-        MsgBox(ary_int.GetLength(0).ToString & ", " & ary_int.GetLength(1).ToString)
-        DisplayTwoDArray(ary_int)
+        MsgBox(ary_sng.GetLength(0).ToString & ", " & ary_sng.GetLength(1).ToString)
+        DisplayTwoDArray(ary_sng)
 
 
-        For i = 0 To ary_int.GetUpperBound(0)
+        For i = 0 To ary_sng.GetUpperBound(0)
             ' Floating division, so rows get 10.01, 10.02 and 10.03.
-            ary_int(i, 2) = 10 + (i + 1) / 100
+            ary_sng(i, 2) = 10 + (i + 1) / 100
         Next
 
-        DisplayTwoDArray(ary_int)
+        DisplayTwoDArray(ary_sng)
 
     End Sub
 
-    Public Sub DisplayTwoDArray(ByVal ary_int As System.Array)
+    Public Sub DisplayTwoDArray(ByVal ary_sng As System.Array)
         Dim i, j As Integer              'used like array indices (dimensions)
-        Dim int_reportstring As String
+        Dim str_reportstring As String
 
-        For i = 0 To ary_int.GetUpperBound(0)
-            For j = 0 To ary_int.GetUpperBound(1)
-                int_reportstring = int_reportstring & "Column(" & j.ToString & "): " & ary_int(i, j) & ", "
+        For i = 0 To ary_sng.GetUpperBound(0)
+            For j = 0 To ary_sng.GetUpperBound(1)
+                str_reportstring = str_reportstring & "Column(" & j.ToString & "): " & ary_sng(i, j) & ", "
             Next
             ' Drops the trailing comma and space left by this row's last column.
-            int_reportstring = Mid(int_reportstring, 1, int_reportstring.Length - 2) & vbCr
+            str_reportstring = Mid(str_reportstring, 1, str_reportstring.Length - 2) & vbCr
         Next
 
-        MsgBox(int_reportstring)
+        MsgBox(str_reportstring)
     End Sub
 
 End Module
