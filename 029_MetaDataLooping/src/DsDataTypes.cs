@@ -572,7 +572,7 @@ namespace MetaDataLooping
                 base.OnRowChanged(e);
                 // Checks the field before invoking, because invoking a null delegate would throw
                 // when no handler is attached.
-                if ((this.DataTypesRowChangedEvent != null) && (this.DataTypesRowChangedEvent != null))
+                if (this.DataTypesRowChangedEvent != null)
                 {
                     this.DataTypesRowChangedEvent(this, new DataTypesRowChangeEvent((DsDataTypes.DataTypesRow) e.Row, e.Action));
                 }
@@ -581,7 +581,7 @@ namespace MetaDataLooping
             protected override void OnRowChanging(DataRowChangeEventArgs e)
             {
                 base.OnRowChanging(e);
-                if ((this.DataTypesRowChangingEvent != null) && (this.DataTypesRowChangingEvent != null))
+                if (this.DataTypesRowChangingEvent != null)
                 {
                     this.DataTypesRowChangingEvent(this, new DataTypesRowChangeEvent((DsDataTypes.DataTypesRow) e.Row, e.Action));
                 }
@@ -590,7 +590,7 @@ namespace MetaDataLooping
             protected override void OnRowDeleted(DataRowChangeEventArgs e)
             {
                 base.OnRowDeleted(e);
-                if ((this.DataTypesRowDeletedEvent != null) && (this.DataTypesRowDeletedEvent != null))
+                if (this.DataTypesRowDeletedEvent != null)
                 {
                     this.DataTypesRowDeletedEvent(this, new DsDataTypes.DataTypesRowChangeEvent((DataTypesRow) e.Row, e.Action));
                 }
@@ -599,7 +599,7 @@ namespace MetaDataLooping
             protected override void OnRowDeleting(DataRowChangeEventArgs e)
             {
                 base.OnRowDeleting(e);
-                if ((this.DataTypesRowDeletingEvent != null) && (this.DataTypesRowDeletingEvent != null))
+                if (this.DataTypesRowDeletingEvent != null)
                 {
                     this.DataTypesRowDeletingEvent(this, new DataTypesRowChangeEvent((DataTypesRow) e.Row, e.Action));
                 }
@@ -805,8 +805,7 @@ namespace MetaDataLooping
                         // Records the error in the Visual Basic runtime's Err state before
                         // rethrowing.
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -828,8 +827,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -851,8 +849,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -874,8 +871,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -897,8 +893,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -922,8 +917,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return str;
                 }
@@ -945,8 +939,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -968,8 +961,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -991,8 +983,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return time;
                 }
@@ -1014,8 +1005,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return str;
                 }
@@ -1037,8 +1027,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return num;
                 }
@@ -1060,8 +1049,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return str;
                 }
@@ -1085,8 +1073,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return buffer;
                 }
@@ -1105,13 +1092,12 @@ namespace MetaDataLooping
                     {
                         // DBNull cannot be unboxed to Guid, so a null value reaches the catch
                         // below.
-                        guid = (Guid) RuntimeHelpers.GetObjectValue(this[this.tableDataTypes.replicationidColumn]);
+                        guid = (Guid) this[this.tableDataTypes.replicationidColumn];
                     }
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return guid;
                 }
@@ -1134,8 +1120,7 @@ namespace MetaDataLooping
                     catch (InvalidCastException exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        InvalidCastException exception = (InvalidCastException) exception1;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", exception1);
                     }
                     return flag;
                 }
