@@ -15,8 +15,9 @@ namespace MetaDataLooping
     using System.Xml.Schema;
 
     /// <summary>
-    /// Typed DataSet holding the single DataTypes table. Both constructors and the XML load path
-    /// must end with InitVars so the cached table and column fields point at live objects.
+    /// Typed DataSet holding the single DataTypes table. Where the table comes from a serialized
+    /// schema, an XML read or a clone, InitVars runs after it so the cached table and column fields
+    /// point at live objects.
     /// </summary>
     [DesignerCategory("code"), ToolboxItem(true), DebuggerStepThrough, Serializable]
     public class DsDataTypes : DataSet
