@@ -6,7 +6,6 @@ Partial Public Class DataTypesForm
         Dim tb As ADOX.Table
         Dim col As ADOX.Column
         Dim colValue As String
-        Dim dt As System.Data.DataTable
         Dim dc As System.Data.DataColumn
 
         adocn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", "Admin", "", -1)
@@ -116,7 +115,6 @@ Partial Public Class DataTypesForm
         Dim cat As New ADOX.Catalog
         Dim tb As ADOX.Table
         Dim col As ADOX.Column
-        Dim dt As System.Data.DataTable
         Dim dc As System.Data.DataColumn
         ' Bounds are inclusive, so this holds 15 rows by 3 columns: name, ADO type name, .NET
         ' type. A table with more than 15 columns overflows it.

@@ -6,7 +6,6 @@ Partial Public Class DataTypesForm2
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim adocatalog As ADODB.Connection, objADOX As ADOX.Catalog
         Dim adoColumn As ADOX.Column
-        Dim dt As System.Data.DataTable
         Dim column As System.Data.DataColumn
         '
         ' fill a connection object with the connection to ADO
@@ -75,7 +74,6 @@ Partial Public Class DataTypesForm2
     Public Sub ShowDataTypeComparison()
         Dim adocatalog As ADODB.Connection, objADOX As ADOX.Catalog
         Dim adoColumn As ADOX.Column
-        Dim dt As System.Data.DataTable
         Dim column As System.Data.DataColumn
         ' 15 rows by 3 columns, one row per column of DataTypes: name, ADO type name, .NET type. A
         ' table with more than 15 columns would overrun the first dimension.

@@ -131,7 +131,7 @@ Public Class DataTypesForm4
     Public Sub DisplayTwoDArray(ByVal ary_int As System.Array)
         'This displays the array contents of ARY_INT as a message box with a string, by
         'wrapping loops within loops.
-        Dim msg, strColumn, strRow As String
+        Dim msg, strColumn As String
         Dim x, y As Integer
         ' Both bounds are inclusive, and rows never filled show empty cells.
         For x = 0 To ary_int.GetUpperBound(0)
