@@ -4,19 +4,19 @@ Partial Public Class DataTypesForm2
     Private objCatalog As ADOX.Catalog
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim adocatalog As ADODB.Connection, objADOX As ADOX.Catalog
+        Dim adoConnection As ADODB.Connection, objADOX As ADOX.Catalog
         Dim adoColumn As ADOX.Column
         Dim column As System.Data.DataColumn
         '
         ' fill a connection object with the connection to ADO
-        adocatalog = New ADODB.Connection()
-        adocatalog.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", _
+        adoConnection = New ADODB.Connection()
+        adoConnection.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", _
                         "Admin", "")
         ' create ADO catalog object (part of ADOX)
         objADOX = New ADOX.Catalog()
         ' The catalog must have a connection before Tables is read.
         Try
-            objADOX.ActiveConnection = adocatalog
+            objADOX.ActiveConnection = adoConnection
             '
             Dim aryColumn As String
             For Each adoColumn In objADOX.Tables.Item("DataTypes").Columns
@@ -29,7 +29,7 @@ Partial Public Class DataTypesForm2
                 Debug.WriteLine(aryColumn)
             Next
         Finally
-            adocatalog.Close()
+            adoConnection.Close()
         End Try
     End Sub
 
@@ -72,7 +72,7 @@ Partial Public Class DataTypesForm2
         End Select
     End Function
     Public Sub ShowDataTypeComparison()
-        Dim adocatalog As ADODB.Connection, objADOX As ADOX.Catalog
+        Dim adoConnection As ADODB.Connection, objADOX As ADOX.Catalog
         Dim adoColumn As ADOX.Column
         Dim column As System.Data.DataColumn
         ' 15 rows by 3 columns, one row per column of DataTypes: name, ADO type name, .NET type. A
@@ -81,12 +81,12 @@ Partial Public Class DataTypesForm2
         Dim intCount, intCount2 As Integer
         '
         ' fill a connection object with the connection to ADO
-        adocatalog = New ADODB.Connection()
-        adocatalog.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", _
+        adoConnection = New ADODB.Connection()
+        adoConnection.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\pawvbnet\MetaDataLooping\bin\dbDataTypes.mdb;", _
                         "Admin", "")
         ' create ADO catalog object (part of ADOX)
         objADOX = New ADOX.Catalog()
-        objADOX.ActiveConnection = adocatalog
+        objADOX.ActiveConnection = adoConnection
         '
         For Each adoColumn In objADOX.Tables.Item("DataTypes").Columns
             ' fill two dim array with column information
@@ -103,7 +103,7 @@ Partial Public Class DataTypesForm2
             ary(intCount, 2) = column.DataType.ToString()
             intCount += 1
         Next
-        adocatalog.Close()
+        adoConnection.Close()
         DisplayTwoDArray(ary)
     End Sub
     ''' <summary>
