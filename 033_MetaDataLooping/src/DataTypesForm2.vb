@@ -18,15 +18,15 @@ Partial Public Class DataTypesForm2
         Try
             objADOX.ActiveConnection = adoConnection
             '
-            Dim aryColumn As String
+            Dim strColumn As String
             For Each adoColumn In objADOX.Tables.Item("DataTypes").Columns
-                aryColumn = adoColumn.Name & "; " & ADODataType(CStr(adoColumn.Type))
-                Debug.WriteLine(aryColumn)
+                strColumn = adoColumn.Name & "; " & ADODataType(CStr(adoColumn.Type))
+                Debug.WriteLine(strColumn)
             Next
             OleDbDataAdapter1.Fill(DsDataTypes1, "DataTypes")
             For Each column In DsDataTypes1.Tables("DataTypes").Columns
-                aryColumn = column.ColumnName & ", " & column.DataType.ToString()
-                Debug.WriteLine(aryColumn)
+                strColumn = column.ColumnName & ", " & column.DataType.ToString()
+                Debug.WriteLine(strColumn)
             Next
         Finally
             adoConnection.Close()
