@@ -29,7 +29,7 @@ Public Class DataTypesForm4
             For Each oClmn In oTbl.Columns
                 ' CStr turns the enum into its number, so adInteger becomes "3", and ADODataType
                 ' compares that string numerically against each constant.
-                Dim msg As [String] = oClmn.Name & "; " & ADODataType(CStr(oClmn.Type))
+                Dim msg As String = oClmn.Name & "; " & ADODataType(CStr(oClmn.Type))
                 System.Diagnostics.Debug.WriteLine(msg)
             Next
 
@@ -37,7 +37,7 @@ Public Class DataTypesForm4
 
             Dim dc As DataColumn
             For Each dc In DsDataTypes1.Tables("DataTypes").Columns
-                Dim msg As [String] = dc.ColumnName & ", " & dc.DataType.ToString
+                Dim msg As String = dc.ColumnName & ", " & dc.DataType.ToString
                 System.Diagnostics.Debug.WriteLine(msg)
             Next dc
         Finally
